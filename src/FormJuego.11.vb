@@ -20,9 +20,9 @@ Partial Public Class FormJuego
             ' number: fase 0 matches "0", fase 10 matches "10".
             Case "0"
                 ' Creación de los pájaros
-                APPo = APPpath & "graficos\pajaros1.bmp"
+                APPo = APPpath & "graficos/pajaros1.bmp"
                 ' APPpath is joined to the folder name with no separator, so it must end in a
-                ' backslash for the path to resolve. FromFile throws if the file is missing or is
+                ' path separator for the path to resolve. FromFile throws if the file is missing or is
                 ' not a valid image, and by then the old objects are already cleared. New Bitmap
                 ' makes an in-memory copy, which is the image MakeTransparent then changes.
                 F = New Bitmap(Bitmap.FromFile(APPo))
@@ -39,14 +39,14 @@ Partial Public Class FormJuego
 
             Case "1"
                 ' Creación de los pájaros
-                APPo = APPpath & "graficos\pajaros1.bmp"
+                APPo = APPpath & "graficos/pajaros1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 20, Decorado25, Me, True, 25, 0)
                 MyControlArrayObjetos(0).BackgroundImage = F
 
             Case "3"
-                APPo = APPpath & "graficos\pajaros1.bmp"
+                APPo = APPpath & "graficos/pajaros1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 10, Decorado31, Me, True, 31, 0)
@@ -60,7 +60,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "4"
                 ' Creación de laser
-                APPo = APPpath & "graficos\laser2.bmp"
+                APPo = APPpath & "graficos/laser2.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' Each AddObjeto is followed at once by setting the image at the index it just
@@ -87,7 +87,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "5"
                 ' Creación de laser
-                APPo = APPpath & "graficos\laser2.bmp"
+                APPo = APPpath & "graficos/laser2.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(-20, 120, Decorado28, Me, True, 28, 1)
@@ -107,7 +107,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "6"
                 ' Creación de laser
-                APPo = APPpath & "graficos\laser2.bmp"
+                APPo = APPpath & "graficos/laser2.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(32, 88, Decorado30, Me, True, 30, 1)
@@ -119,7 +119,7 @@ Partial Public Class FormJuego
                 F = Nothing
 
                 ' Creación de la luz de disparo1 del puño
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 ' A second bitmap replaces F. Objects 0 to 2 keep the laser image they already
                 ' hold, and the fire light goes to index 3 because three lasers come before it;
                 ' adding or removing a laser above shifts this index.
@@ -134,7 +134,7 @@ Partial Public Class FormJuego
 
             Case "7"
                 ' Creación de laser
-                APPo = APPpath & "graficos\laser2.bmp"
+                APPo = APPpath & "graficos/laser2.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(25, 88, Decorado19, Me, True, 19, 1)
@@ -155,7 +155,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "8"
                 ' Creación de laser
-                APPo = APPpath & "graficos\laser2.bmp"
+                APPo = APPpath & "graficos/laser2.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(28, 115, Decorado23, Me, True, 23, 1)
@@ -167,7 +167,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "9"
                 ' Creación de la luz de disparo1 de la pierna izquierda
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' A single fire light, so it is index 0 and the only object of this stage.
@@ -177,7 +177,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "10"
                 ' Trampolìn 5
-                APPo = APPpath & "graficos\puente.bmp"
+                APPo = APPpath & "graficos/puente.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' Bridge pieces: eight objects on consecutive tiles 20 to 27, all with the same
@@ -202,7 +202,7 @@ Partial Public Class FormJuego
 
             Case "11"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 85, Decorado3, Me, True, 3, 2)
@@ -238,7 +238,7 @@ Partial Public Class FormJuego
 
             Case "12"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
@@ -275,7 +275,7 @@ Partial Public Class FormJuego
 
             Case "13"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
@@ -303,7 +303,7 @@ Partial Public Class FormJuego
                 F = Nothing
             Case "14"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
@@ -341,7 +341,7 @@ Partial Public Class FormJuego
             ' Sixteen lights, one on each tile 1 to 16, so the light on tile N is at index N-1.
             Case "18"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
@@ -398,7 +398,7 @@ Partial Public Class FormJuego
 
             Case "19"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
@@ -454,7 +454,7 @@ Partial Public Class FormJuego
 
             Case "20"
                 ' Creación de las luces de disparo
-                APPo = APPpath & "graficos\fuego1.bmp"
+                APPo = APPpath & "graficos/fuego1.bmp"
                 F = New Bitmap(Bitmap.FromFile(APPo))
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 

@@ -2,6 +2,77 @@ Partial Public Class FormJuego
     Inherits System.Windows.Forms.Form
 
 #Region "Conrol Array para las farolas"
+    ''' <summary>
+    ''' A lantern: a picture on a Decorado box whose Image the timers change.
+    ''' </summary>
+    Public Class Farolas
+        Inherits PictureBox
+
+        Public Sub New()
+            SizeMode = PictureBoxSizeMode.AutoSize
+            BackColor = Color.Transparent
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The lanterns of the screens, each shown on its Decorado box. Left and Top are the position in
+    ''' the box. AccessibleName holds the box's own offset in Bruce's coordinates, 40 per box; boxes 17
+    ''' to 32 form the row 174 px above and add 2000 to mark it. AccessibleDescription holds the last
+    ''' argument: the screen of a lantern, the kind of a moving object.
+    ''' </summary>
+    Public Class AddFarolas
+        Inherits System.Collections.CollectionBase
+
+        ''' <summary>
+        ''' The form is the one that shows the boxes; nothing of it is read, since its controls do not
+        ''' exist yet.
+        ''' </summary>
+        Public Sub New(ByVal formulario As Form)
+        End Sub
+
+        Public Sub AddFarolilla(ByVal x As Short, ByVal y As Short, ByVal decorado As PictureBox, ByVal formulario As Form, ByVal visible As Boolean, ByVal numero As Short, ByVal descripcion As Short)
+            Poner(New Farolas(), x, y, decorado, visible, numero, descripcion)
+        End Sub
+
+        Protected Sub Poner(ByVal control As PictureBox, ByVal x As Short, ByVal y As Short, ByVal decorado As PictureBox, ByVal visible As Boolean, ByVal numero As Short, ByVal descripcion As Short)
+            control.Left = x
+            control.Top = y
+            control.Visible = visible
+            control.AccessibleName = If(numero > 16, 2000 + 40 * (numero - 17), 40 * (numero - 1))
+            control.AccessibleDescription = descripcion
+            decorado.Controls.Add(control)
+            List.Add(control)
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal indice As Integer) As PictureBox
+            Get
+                Return CType(List.Item(indice), PictureBox)
+            End Get
+        End Property
+
+        Public Function contador() As Integer
+            Return Count
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' The moving objects of a screen (birds, lasers, fires, the bridge), placed as the lanterns are.
+    ''' The callers set each one's BackgroundImage.
+    ''' </summary>
+    Public Class ObjetosMovi
+        Inherits AddFarolas
+
+        Public Sub New(ByVal formulario As Form)
+            MyBase.New(formulario)
+        End Sub
+
+        Public Sub AddObjeto(ByVal x As Short, ByVal y As Short, ByVal decorado As PictureBox, ByVal formulario As Form, ByVal visible As Boolean, ByVal numero As Short, ByVal tipo As Short)
+            Dim objeto As New PictureBox()
+            objeto.Size = New Size(40, 24)
+            objeto.BackColor = Color.Transparent
+            Poner(objeto, x, y, decorado, visible, numero, tipo)
+        End Sub
+    End Class
 #End Region
 
     ''' <summary>

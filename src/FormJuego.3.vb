@@ -29,7 +29,7 @@ Partial Public Class FormJuego
             ' The index is joined to the prefix as text, so ini1.bmp goes to Decorado17. The
             ' second loop sends ini17.bmp to Decorado1. Any missing file makes Image.FromFile
             ' throw and stops the load midway. APPpath must end in a path separator.
-            Dim DirAct As String = APPpath & "graficos\ini" & DecImang & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/ini" & DecImang & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
@@ -38,7 +38,7 @@ Partial Public Class FormJuego
         DecImang = 1
         Do
 
-            Dim DirAct As String = APPpath & "graficos\ini" & DecImang + 16 & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/ini" & DecImang + 16 & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1
@@ -56,7 +56,7 @@ Partial Public Class FormJuego
         Dim DecImang As Int16 = 1
         Do
 
-            Dim DirAct As String = APPpath & "graficos\inl" & DecImang & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/inl" & DecImang & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
@@ -65,7 +65,7 @@ Partial Public Class FormJuego
         DecImang = 1
         Do
 
-            Dim DirAct As String = APPpath & "graficos\inl" & DecImang + 16 & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/inl" & DecImang + 16 & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1
@@ -85,7 +85,7 @@ Partial Public Class FormJuego
 
         Do
 
-            Dim DirAct As String = APPpath & "graficos\in1" & DecImang & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/in1" & DecImang & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
@@ -94,7 +94,7 @@ Partial Public Class FormJuego
         DecImang = 1
         Do
 
-            Dim DirAct As String = APPpath & "graficos\in1" & DecImang + 16 & ".bmp"
+            Dim DirAct As String = APPpath & "graficos/in1" & DecImang + 16 & ".bmp"
             Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1

@@ -107,10 +107,10 @@ Partial Public Class FormJuego
         ' Slots 17 to 32 (imageCoord + 16) get ini02, except the first three on stage 18, which
         ' get ini01. Slots 1 to 16 always get ini01.
         For imageCoord = 1 To 16
-            Dim ImagenCargar As String = "graficos\ini02.bmp"
-            If FASE = 18 And imageCoord = 1 Then ImagenCargar = "graficos\ini01.bmp"
-            If FASE = 18 And imageCoord = 2 Then ImagenCargar = "graficos\ini01.bmp"
-            If FASE = 18 And imageCoord = 3 Then ImagenCargar = "graficos\ini01.bmp"
+            Dim ImagenCargar As String = "graficos/ini02.bmp"
+            If FASE = 18 And imageCoord = 1 Then ImagenCargar = "graficos/ini01.bmp"
+            If FASE = 18 And imageCoord = 2 Then ImagenCargar = "graficos/ini01.bmp"
+            If FASE = 18 And imageCoord = 3 Then ImagenCargar = "graficos/ini01.bmp"
             Dim rutaImagen As String = APPpath & ImagenCargar
             ' Each slot receives its own Bitmap, so disposing one panel's image never affects
             ' another panel.
@@ -118,7 +118,7 @@ Partial Public Class FormJuego
             LoadDecorado(imageCoord + 16, DecoImage)
         Next
         For imageCoord = 1 To 16
-            Dim rutaImagen As String = APPpath & "graficos\ini01.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/ini01.bmp"
 
             Dim DecoImage As Image = New Bitmap(Image.FromFile(rutaImagen, False))
             LoadDecorado(imageCoord, DecoImage)
@@ -138,54 +138,54 @@ Partial Public Class FormJuego
         ' group, so all of its members are loaded or skipped together. Magenta pixels become
         ' transparent.
         If corte1 Is Nothing Then
-            Dim rutaImagen As String = APPpath & "graficos\corte1.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/corte1.bmp"
             corte1 = New Bitmap(Image.FromFile(rutaImagen, False))
-            rutaImagen = APPpath & "graficos\corte2.bmp"
+            rutaImagen = APPpath & "graficos/corte2.bmp"
             corte2 = New Bitmap(Image.FromFile(rutaImagen, False))
             corte1.MakeTransparent(Color.Magenta)
             corte2.MakeTransparent(Color.Magenta)
         End If
         If bichos1 Is Nothing Then
-            Dim rutaImagen As String = APPpath & "graficos\bicho1.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/bicho1.bmp"
             bichos1 = New Bitmap(Image.FromFile(rutaImagen, False))
-            rutaImagen = APPpath & "graficos\bicho2.bmp"
+            rutaImagen = APPpath & "graficos/bicho2.bmp"
             bichos2 = New Bitmap(Image.FromFile(rutaImagen, False))
             bichos1.MakeTransparent(Color.Magenta)
             bichos2.MakeTransparent(Color.Magenta)
         End If
         If bola1 Is Nothing Then
-            Dim rutaImagen As String = APPpath & "graficos\bola1.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/bola1.bmp"
             bola1 = New Bitmap(Image.FromFile(rutaImagen, False))
-            rutaImagen = APPpath & "graficos\bola2.bmp"
+            rutaImagen = APPpath & "graficos/bola2.bmp"
             bola2 = New Bitmap(Image.FromFile(rutaImagen, False))
             bola1.MakeTransparent(Color.Magenta)
             bola2.MakeTransparent(Color.Magenta)
         End If
         If fuego0 Is Nothing Then
-            Dim rutaImagen As String = APPpath & "graficos\fuego0.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/fuego0.bmp"
             fuego0 = New Bitmap(Image.FromFile(rutaImagen, False))
             fuego0.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\fuego1.bmp"
+            rutaImagen = APPpath & "graficos/fuego1.bmp"
             fuego1 = New Bitmap(Image.FromFile(rutaImagen, False))
             fuego1.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\fuego2.bmp"
+            rutaImagen = APPpath & "graficos/fuego2.bmp"
             fuego2 = New Bitmap(Image.FromFile(rutaImagen, False))
             fuego2.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\fuego3.bmp"
+            rutaImagen = APPpath & "graficos/fuego3.bmp"
             fuego3 = New Bitmap(Image.FromFile(rutaImagen, False))
             fuego3.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\fuego4.bmp"
+            rutaImagen = APPpath & "graficos/fuego4.bmp"
             fuego4 = New Bitmap(Image.FromFile(rutaImagen, False))
             fuego4.MakeTransparent(Color.Magenta)
         End If
         If laser1 Is Nothing Then
-            Dim rutaImagen As String = APPpath & "graficos\laser1.bmp"
+            Dim rutaImagen As String = APPpath & "graficos/laser1.bmp"
             laser1 = New Bitmap(Image.FromFile(rutaImagen, False))
             laser1.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\laser2.bmp"
+            rutaImagen = APPpath & "graficos/laser2.bmp"
             laser2 = New Bitmap(Image.FromFile(rutaImagen, False))
             laser2.MakeTransparent(Color.Magenta)
-            rutaImagen = APPpath & "graficos\laser3.bmp"
+            rutaImagen = APPpath & "graficos/laser3.bmp"
             laser3 = New Bitmap(Image.FromFile(rutaImagen, False))
             laser3.MakeTransparent(Color.Magenta)
         End If

@@ -297,7 +297,7 @@ SUMO:
             ' and pajaros2, and pajaros0 is never loaded. The bitmap is read from disk on every
             ' tick.
             TimeObjArray = TimeObjArray + 1
-            temprr = APPpath & "graficos\pajaros" & TimeObjArray & ".bmp"
+            temprr = APPpath & "graficos/pajaros" & TimeObjArray & ".bmp"
             If TimeObjArray >= 2 Then TimeObjArray = 0
             rr = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             'TRANSPARENCIA
@@ -453,7 +453,7 @@ SUMO:
             Dim temprr As String
             Dim gfx As System.Drawing.Graphics
             Dim RRRINTA, RRRINT1, RRRINT2 As System.Drawing.Bitmap
-            temprr = APPpath & "graficos\" & imagen1
+            temprr = APPpath & "graficos/" & imagen1
             RRRINTA = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             RRRINTA.MakeTransparent(Color.Magenta)
             RRR = New System.Drawing.Bitmap(OBJdeco1.BackgroundImage)
@@ -463,7 +463,7 @@ SUMO:
             OBJdeco1.BackgroundImage = RRR
 
             '----- tubo -------------------
-            temprr = APPpath & "graficos\" & imagen2
+            temprr = APPpath & "graficos/" & imagen2
             RRRINT1 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             'TRANSPARENCIA
             RRRINT1.MakeTransparent(Color.Magenta)
@@ -476,7 +476,7 @@ SUMO:
 
             ' ------------SUELO2---------------
 
-            temprr = APPpath & "graficos\" & imagen3
+            temprr = APPpath & "graficos/" & imagen3
             RRRINT2 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             'TRANSPARENCIA
             RRRINT2.MakeTransparent(Color.Magenta)
@@ -509,7 +509,7 @@ SUMO:
             Dim temprr As String
             Dim gfx As System.Drawing.Graphics
             Dim RRRINTA, RRRINT1 As System.Drawing.Bitmap
-            temprr = APPpath & "graficos\" & imagen1
+            temprr = APPpath & "graficos/" & imagen1
             RRRINTA = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             RRRINTA.MakeTransparent(Color.Magenta)
             RRR = New System.Drawing.Bitmap(OBJdeco1.BackgroundImage)
@@ -519,7 +519,7 @@ SUMO:
             OBJdeco1.BackgroundImage = RRR
 
             '----- tubo -------------------
-            temprr = APPpath & "graficos\" & imagen2
+            temprr = APPpath & "graficos/" & imagen2
             RRRINT1 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             'TRANSPARENCIA
             RRRINT1.MakeTransparent(Color.Magenta)
@@ -585,8 +585,8 @@ SUMO:
         If Pestadopuente = 1 Or Pestadopuente = 2 Then 'de las dos maneras
             Dim RRR As Bitmap
             Dim temprr As String
-            temprr = APPpath & "graficos\puente2.bmp"
-            If Pestadopuente = 1 Then temprr = APPpath & "graficos\puente.bmp"
+            temprr = APPpath & "graficos/puente2.bmp"
+            If Pestadopuente = 1 Then temprr = APPpath & "graficos/puente.bmp"
             RRR = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
             RRR.MakeTransparent(Color.Magenta)
             MyControlArrayObjetos.Item(0).BackgroundImage = RRR

@@ -17,7 +17,7 @@ Partial Public Class FormJuego
 		If Not objetospintados Then
 
 			'CARGA LAS DIRECCIONES DE LAS IMAGENES
-			direccionImagen1 = APPpath & "graficos\" & imagen1
+			direccionImagen1 = APPpath & "graficos/" & imagen1
 
 			'CARGAR LAS IMAGENES NUEVAS
 
@@ -63,7 +63,7 @@ Partial Public Class FormJuego
 			If ContBichoFinal >= 15 Then imagen1 = "in0.bmp"
 			If ContBichoFinal < 15 Then imagen1 = "in1.bmp"
 			If ContBichoFinal >= 30 Then ContBichoFinal = 0
-			Dim direccionImagen1 As String = APPpath & "graficos\" & imagen1
+			Dim direccionImagen1 As String = APPpath & "graficos/" & imagen1
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(direccionImagen1, False))
@@ -145,7 +145,7 @@ Partial Public Class FormJuego
 		If Not objetospintados Then
 
 			'CARGA LAS DIRECCIONES DE LAS IMAGENES
-			direccionImagen1 = APPpath & "graficos\" & imagen1
+			direccionImagen1 = APPpath & "graficos/" & imagen1
 
 			'CARGAR LAS IMAGENES NUEVAS
 
@@ -363,7 +363,7 @@ Partial Public Class FormJuego
 		ctObjeto = ctObjeto + 1
 		If ctObjeto >= 5 And ctObjeto <= 15 Then
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen1 As String = APPpath & "graficos\goo.bmp"
+			Dim imagen1 As String = APPpath & "graficos/goo.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen1, False))
@@ -408,7 +408,7 @@ Partial Public Class FormJuego
 			GameOverActivo = True
 			Call FinalizarJuego()
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen1 As String = APPpath & "graficos\G_O1.bmp"
+			Dim imagen1 As String = APPpath & "graficos/G_O1.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen1, False))
@@ -427,7 +427,7 @@ Partial Public Class FormJuego
 			GO1.Dispose()
 			imagen1 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen2 As String = APPpath & "graficos\G_O2.bmp"
+			Dim imagen2 As String = APPpath & "graficos/G_O2.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva2 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen2, False))
@@ -444,7 +444,7 @@ Partial Public Class FormJuego
 			GO2.Dispose()
 			imagen2 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen3 As String = APPpath & "graficos\G_O3.bmp"
+			Dim imagen3 As String = APPpath & "graficos/G_O3.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva3 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen3, False))
@@ -461,7 +461,7 @@ Partial Public Class FormJuego
 			GO3.Dispose()
 			imagen3 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen4 As String = APPpath & "graficos\G_O4.bmp"
+			Dim imagen4 As String = APPpath & "graficos/G_O4.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva4 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen4, False))
@@ -478,7 +478,7 @@ Partial Public Class FormJuego
 			GO4.Dispose()
 			imagen4 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen5 As String = APPpath & "graficos\G_O5.bmp"
+			Dim imagen5 As String = APPpath & "graficos/G_O5.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva5 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen5, False))
@@ -495,7 +495,7 @@ Partial Public Class FormJuego
 			GO5.Dispose()
 			imagen5 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen6 As String = APPpath & "graficos\G_O6.bmp"
+			Dim imagen6 As String = APPpath & "graficos/G_O6.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva6 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen6, False))
@@ -512,7 +512,7 @@ Partial Public Class FormJuego
 			GO6.Dispose()
 			imagen6 = Nothing
 			'CARGA LA DIRECCION DE LA IMAGENES
-			Dim imagen7 As String = APPpath & "graficos\G_O7.bmp"
+			Dim imagen7 As String = APPpath & "graficos/G_O7.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
 			Dim imagennueva7 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen7, False))

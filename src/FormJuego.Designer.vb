@@ -1659,7 +1659,7 @@ Partial Class FormJuego
         Me.Controls.Add(Me.PictureBox6)
         Me.Controls.Add(Me.PictureBox9)
         Me.Cursor = System.Windows.Forms.Cursors.No
-        Me.Enabled = False
+        Me.Enabled = True
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False

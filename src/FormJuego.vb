@@ -173,11 +173,10 @@ Partial Public Class FormJuego
   Private BruceenAire As Boolean
   Friend WithEvents INTERFACE1 As System.Windows.Forms.PictureBox
   ''' <summary>
-  ''' Mid is 1-based and the length is the position of the last backslash, so the folder keeps its
-  ''' trailing separator and file names can be appended directly. For example, "C:\Juego\Bruce.exe"
-  ''' gives "C:\Juego\".
+  ''' The program's folder with its trailing separator, so file names can be appended directly. For
+  ''' example, "C:\Juego\" under Windows and "/juego/" under Mono.
   ''' </summary>
-  Private APPpath As String = Mid(Application.ExecutablePath, 1, InStrRev(Application.ExecutablePath, "\"))
+  Private APPpath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
   Private ctObjeto As Short
   Private BruceenBarra As Boolean
   Private NinjaenAire As Boolean
