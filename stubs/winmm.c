@@ -18,7 +18,7 @@
 #define MCIERR_DUPLICATE_ALIAS 289
 #define MCIERR_INVALID_FILE 296
 
-#define MAX_SONGS 32
+#define MAX_SONGS 256
 #define MAX_TEMPOS 256
 
 typedef struct {
