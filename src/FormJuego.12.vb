@@ -681,8 +681,12 @@ Partial Public Class FormJuego
     End Sub
 
 
+    ''' <summary>
+    ''' Every frame leaves behind the bitmaps that MezclaBruce and the painters made for the frame
+    ''' before; collecting them frees the memory that they hold outside the managed heap.
+    ''' </summary>
     Private Sub ReciclarMemoria()
-
+        GC.Collect()
     End Sub
     ''' <summary>
     ''' Takes one life, refreshes the icons and reloads the last loaded screen images. Returns True

@@ -1,18 +1,11 @@
 Public Class CombateTests
-    Private Shared Function Partida() As Juego
-        Dim juego As New Juego()
-        juego.Tecla(Keys.Space)
-        juego.Soltar(Keys.Space)
-        Return juego
-    End Function
-
     ''' <summary>
     ''' Space standing punches: the ninja within reach is knocked down, its bar empties and it
     ''' scores 100. Space while walking kicks: the sumo loses 20 of its 50 and it scores 15.
     ''' </summary>
     <Fact>
     Public Sub PunoYPatadaDerribanYPuntuan()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego.Tick(30)
             juego("Lbruce") = 100
             juego("Tbruce") = 120
@@ -48,7 +41,7 @@ Public Class CombateTests
     ''' </summary>
     <Fact>
     Public Sub PinchosYGolpesQuitanEnergiaYSinEnergiaPierdeUnaVida()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("FASE") = 4
             juego.Tecla(Keys.Back)
             juego("Lbruce") = 280
@@ -88,7 +81,7 @@ Public Class CombateTests
     ''' </summary>
     <Fact>
     Public Sub SinVidasSaleGameOverYVuelveElMenu()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("Vidas") = 1
             juego("GameOver") = True
             juego.TickObjetos()
@@ -109,7 +102,7 @@ Public Class CombateTests
     ''' </summary>
     <Fact>
     Public Sub VidaExtraPasados110000()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("Spuntos") = 109990
             juego("GrabaPuntos") = 100
             juego.TickObjetos()
@@ -126,27 +119,27 @@ Public Class CombateTests
     ''' </summary>
     <Fact>
     Public Sub ElJefeCaeYLlegaElFinal()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("FASE") = 19
             juego.Tecla(Keys.Back)
             Assert.Equal(20S, juego("FASE"))
+            Dim patada As Action =
+                Sub()
+                    juego.Tecla(Keys.Right)
+                    juego.Tecla(Keys.Space)
+                    juego("Lbruce") = CShort(juego("Lbichofinal")) + 550
+                    juego("Tbruce") = CShort(juego("Tbichofinal")) + 20
+                    juego.Tick()
+                    juego.Soltar(Keys.Right)
+                    juego.Soltar(Keys.Space)
+                End Sub
             juego("VidaBichoFinal") = 2
-            juego.Tecla(Keys.Right)
-            juego.Tecla(Keys.Space)
-            juego("Lbruce") = CShort(juego("Lbichofinal")) + 550
-            juego("Tbruce") = CShort(juego("Tbichofinal")) + 20
-            juego.Tick()
+            patada()
             Assert.Equal(1S, juego("VidaBichoFinal"))
-            juego.Soltar(Keys.Right)
-            juego.Soltar(Keys.Space)
             While CBool(juego("KObichofinal"))
                 juego.Tick()
             End While
-            juego.Tecla(Keys.Right)
-            juego.Tecla(Keys.Space)
-            juego("Lbruce") = CShort(juego("Lbichofinal")) + 550
-            juego("Tbruce") = CShort(juego("Tbichofinal")) + 20
-            juego.Tick()
+            patada()
             Assert.Equal(0S, juego("VidaBichoFinal"))
 
             Dim salida As String = ErrorEstandar.Capturar(

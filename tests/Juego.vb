@@ -16,6 +16,16 @@ Public Class Juego
         Form.Show()
     End Sub
 
+    ''' <summary>
+    ''' A game started from the menu with Space, as a player starts it.
+    ''' </summary>
+    Public Shared Function Partida() As Juego
+        Dim juego As New Juego()
+        juego.Tecla(Keys.Space)
+        juego.Soltar(Keys.Space)
+        Return juego
+    End Function
+
     Public Sub Tecla(ByVal tecla As Keys)
         Llamar("Form1_KeyDown", Form, New KeyEventArgs(tecla))
     End Sub

@@ -1,18 +1,11 @@
 Public Class MovimientoTests
-    Private Shared Function Partida() As Juego
-        Dim juego As New Juego()
-        juego.Tecla(Keys.Space)
-        juego.Soltar(Keys.Space)
-        Return juego
-    End Function
-
     ''' <summary>
     ''' Right walks Bruce 4 px a tick until the wall of screen 1 at 580 holds him; Q jumps him off
     ''' the floor at 120 and he lands on it again.
     ''' </summary>
     <Fact>
     Public Sub AndaSaltaYLoParanParedYSuelo()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             Assert.Equal(0S, juego("Lbruce"))
             juego.Tecla(Keys.Right)
             juego.Tick(5)
@@ -37,7 +30,7 @@ Public Class MovimientoTests
     ''' </summary>
     <Fact>
     Public Sub SubeYBajaLaEscalera()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("Lbruce") = 280
             juego("Tbruce") = 60
             juego.Tick(3)
@@ -56,7 +49,7 @@ Public Class MovimientoTests
     ''' </summary>
     <Fact>
     Public Sub SeAgarraALaBarra()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("FASE") = 16
             juego.Tecla(Keys.Back)
             juego("Lbruce") = 200
@@ -78,7 +71,7 @@ Public Class MovimientoTests
     ''' </summary>
     <Fact>
     Public Sub LaSalidaLlevaALaPantallaSiguiente()
-        Using juego As Juego = Partida()
+        Using juego As Juego = Juego.Partida()
             juego("Lbruce") = 612
             juego("Tbruce") = 20
             juego.Tecla(Keys.Right)
