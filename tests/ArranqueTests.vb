@@ -1,13 +1,7 @@
 Public Class ArranqueTests
-    Private Shared Function Color(ByVal archivo As String) As Integer
-        Using imagen As New Bitmap(archivo)
-            Return imagen.GetPixel(0, 0).ToArgb()
-        End Using
-    End Function
-
     Private Shared Sub TodasLasCajas(ByVal juego As Juego, ByVal archivo As String)
         For caja As Integer = 1 To 32
-            Assert.Equal(Color(archivo), juego.Fondo("Decorado" & caja).ToArgb())
+            Assert.Equal(Juego.ColorDe(archivo), juego.Fondo("Decorado" & caja).ToArgb())
         Next
     End Sub
 

@@ -87,10 +87,9 @@ Public Class CombateTests
             juego.TickObjetos()
             Assert.True(CBool(juego("GameOverActivo")))
             Assert.False(CType(juego("TempGAME"), Timer).Enabled)
-            Dim panel As Color = New Bitmap("graficos/G_O1.bmp").GetPixel(0, 0)
             For caja As Integer = 22 To 28
                 Dim imagen As Bitmap = CType(CType(juego("Decorado" & caja), PictureBox).BackgroundImage, Bitmap)
-                Assert.Equal(panel.ToArgb(), imagen.GetPixel(20, 140).ToArgb())
+                Assert.Equal(Juego.ColorDe("graficos/G_O1.bmp"), imagen.GetPixel(20, 140).ToArgb())
             Next
             juego.TickObjetos(100)
             Assert.Equal(0S, juego("FASE"))
@@ -151,9 +150,7 @@ Public Class CombateTests
                 End Sub)
             Assert.Equal(21S, juego("FASE"))
             Assert.Contains("/ValdazaFinal.mid", salida)
-            Using final As New Bitmap("graficos/in11.bmp")
-                Assert.Equal(final.GetPixel(0, 0).ToArgb(), juego.Fondo("Decorado17").ToArgb())
-            End Using
+            Assert.Equal(Juego.ColorDe("graficos/in11.bmp"), juego.Fondo("Decorado17").ToArgb())
         End Using
     End Sub
 End Class

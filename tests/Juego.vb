@@ -82,6 +82,15 @@ Public Class Juego
         Return imagen.GetPixel(imagen.Width \ 2, imagen.Height \ 2)
     End Function
 
+    ''' <summary>
+    ''' The colour, as ARGB, of a one-colour placeholder picture beside the program.
+    ''' </summary>
+    Public Shared Function ColorDe(ByVal archivo As String) As Integer
+        Using imagen As New Bitmap(archivo)
+            Return imagen.GetPixel(0, 0).ToArgb()
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
     End Sub
