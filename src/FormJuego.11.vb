@@ -22,10 +22,10 @@ Partial Public Class FormJuego
                 ' Creación de los pájaros
                 APPo = APPpath & "graficos/pajaros1.bmp"
                 ' APPpath is joined to the folder name with no separator, so it must end in a
-                ' path separator for the path to resolve. FromFile throws if the file is missing or is
-                ' not a valid image, and by then the old objects are already cleared. New Bitmap
-                ' makes an in-memory copy, which is the image MakeTransparent then changes.
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                ' path separator for the path to resolve. CargarImagen throws if the file is missing or
+                ' is not a valid image, and by then the old objects are already cleared. It returns
+                ' an in-memory copy, which is the image MakeTransparent then changes.
+                F = CargarImagen(APPo)
                 ' Every magenta pixel becomes fully transparent, so the sprite sheets must use
                 ' magenta only where the scenery should show through.
                 F.MakeTransparent(System.Drawing.Color.Magenta)
@@ -40,14 +40,14 @@ Partial Public Class FormJuego
             Case "1"
                 ' Creación de los pájaros
                 APPo = APPpath & "graficos/pajaros1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 20, Decorado25, Me, True, 25, 0)
                 MyControlArrayObjetos(0).BackgroundImage = F
 
             Case "3"
                 APPo = APPpath & "graficos/pajaros1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 10, Decorado31, Me, True, 31, 0)
                 MyControlArrayObjetos.AddObjeto(10, 25, Decorado31, Me, True, 31, 0)
@@ -55,13 +55,16 @@ Partial Public Class FormJuego
                 MyControlArrayObjetos.AddObjeto(0, 15, Decorado30, Me, True, 30, 0)
                 MyControlArrayObjetos.AddObjeto(0, 10, Decorado28, Me, True, 28, 0)
                 MyControlArrayObjetos(0).BackgroundImage = F
+                MyControlArrayObjetos(1).BackgroundImage = F
+                MyControlArrayObjetos(2).BackgroundImage = F
+                MyControlArrayObjetos(3).BackgroundImage = F
                 ' Setting F to Nothing only drops this local reference; the objects keep the
                 ' bitmap they were given.
                 F = Nothing
             Case "4"
                 ' Creación de laser
                 APPo = APPpath & "graficos/laser2.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' Each AddObjeto is followed at once by setting the image at the index it just
                 ' filled (0, 1, 2, ...). Inserting an object in the middle means renumbering every
@@ -88,7 +91,7 @@ Partial Public Class FormJuego
             Case "5"
                 ' Creación de laser
                 APPo = APPpath & "graficos/laser2.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(-20, 120, Decorado28, Me, True, 28, 1)
                 MyControlArrayObjetos(0).BackgroundImage = F
@@ -108,7 +111,7 @@ Partial Public Class FormJuego
             Case "6"
                 ' Creación de laser
                 APPo = APPpath & "graficos/laser2.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(32, 88, Decorado30, Me, True, 30, 1)
                 MyControlArrayObjetos(0).BackgroundImage = F
@@ -123,7 +126,7 @@ Partial Public Class FormJuego
                 ' A second bitmap replaces F. Objects 0 to 2 keep the laser image they already
                 ' hold, and the fire light goes to index 3 because three lasers come before it;
                 ' adding or removing a laser above shifts this index.
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 7, Decorado21, Me, True, 21, 2)
                 MyControlArrayObjetos(3).BackgroundImage = F
@@ -135,7 +138,7 @@ Partial Public Class FormJuego
             Case "7"
                 ' Creación de laser
                 APPo = APPpath & "graficos/laser2.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(25, 88, Decorado19, Me, True, 19, 1)
                 MyControlArrayObjetos(0).BackgroundImage = F
@@ -156,7 +159,7 @@ Partial Public Class FormJuego
             Case "8"
                 ' Creación de laser
                 APPo = APPpath & "graficos/laser2.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(28, 115, Decorado23, Me, True, 23, 1)
                 MyControlArrayObjetos(0).BackgroundImage = F
@@ -168,7 +171,7 @@ Partial Public Class FormJuego
             Case "9"
                 ' Creación de la luz de disparo1 de la pierna izquierda
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' A single fire light, so it is index 0 and the only object of this stage.
                 MyControlArrayObjetos.AddObjeto(0, 65, Decorado14, Me, True, 14, 2)
@@ -178,7 +181,7 @@ Partial Public Class FormJuego
             Case "10"
                 ' Trampolìn 5
                 APPo = APPpath & "graficos/puente.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 ' Bridge pieces: eight objects on consecutive tiles 20 to 27, all with the same
                 ' numbers (0, 150) and kind 10, at indices 0 to 7.
@@ -203,7 +206,7 @@ Partial Public Class FormJuego
             Case "11"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
                 MyControlArrayObjetos.AddObjeto(0, 85, Decorado3, Me, True, 3, 2)
                 MyControlArrayObjetos(0).BackgroundImage = F
@@ -239,7 +242,7 @@ Partial Public Class FormJuego
             Case "12"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 MyControlArrayObjetos.AddObjeto(0, 73, Decorado7, Me, True, 7, 2)
@@ -276,7 +279,7 @@ Partial Public Class FormJuego
             Case "13"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 MyControlArrayObjetos.AddObjeto(0, -12, Decorado8, Me, True, 8, 2)
@@ -304,7 +307,7 @@ Partial Public Class FormJuego
             Case "14"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 MyControlArrayObjetos.AddObjeto(0, -12, Decorado7, Me, True, 7, 2)
@@ -342,7 +345,7 @@ Partial Public Class FormJuego
             Case "18"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 MyControlArrayObjetos.AddObjeto(0, 95, Decorado1, Me, True, 1, 2)
@@ -399,7 +402,7 @@ Partial Public Class FormJuego
             Case "19"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 MyControlArrayObjetos.AddObjeto(0, 95, Decorado1, Me, True, 1, 2)
@@ -455,7 +458,7 @@ Partial Public Class FormJuego
             Case "20"
                 ' Creación de las luces de disparo
                 APPo = APPpath & "graficos/fuego1.bmp"
-                F = New Bitmap(Bitmap.FromFile(APPo))
+                F = CargarImagen(APPo)
                 F.MakeTransparent(System.Drawing.Color.Magenta)
 
                 ' Eight lights on tiles 2, 3, 5, 7, 9, 11, 13 and 16, at indices 0 to 7 in that

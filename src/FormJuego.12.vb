@@ -682,11 +682,31 @@ Partial Public Class FormJuego
 
 
     ''' <summary>
-    ''' Every frame leaves behind the bitmaps that MezclaBruce and the painters made for the frame
-    ''' before; collecting them frees the memory that they hold outside the managed heap.
+    ''' Every frame leaves behind the sprite bitmaps that each read of an ImageList's Images makes;
+    ''' collecting them frees the memory that they hold outside the managed heap.
     ''' </summary>
     Private Sub ReciclarMemoria()
         GC.Collect()
+    End Sub
+
+    ''' <summary>
+    ''' A copy of the picture in the file at ruta; the image read from the file is disposed at once,
+    ''' so that the file is not held open.
+    ''' </summary>
+    Private Function CargarImagen(ByVal ruta As String) As Bitmap
+        Using imagen As Image = Image.FromFile(ruta, False)
+            Return New Bitmap(imagen)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Puts nueva in destino and disposes the image that it replaces, unless that is the same image
+    ''' or the tile's host image, which the next frame starts from again.
+    ''' </summary>
+    Private Sub Reemplazar(ByRef destino As Image, ByVal nueva As Image, ByVal host As Image)
+        Dim anterior As Image = destino
+        destino = nueva
+        If anterior IsNot nueva And anterior IsNot host Then anterior.Dispose()
     End Sub
     ''' <summary>
     ''' Takes one life, refreshes the icons and reloads the last loaded screen images. Returns True

@@ -27,10 +27,10 @@ Partial Public Class FormJuego
         Do
 
             ' The index is joined to the prefix as text, so ini1.bmp goes to Decorado17. The
-            ' second loop sends ini17.bmp to Decorado1. Any missing file makes Image.FromFile
+            ' second loop sends ini17.bmp to Decorado1. Any missing file makes CargarImagen
             ' throw and stops the load midway. APPpath must end in a path separator.
             Dim DirAct As String = APPpath & "graficos/ini" & DecImang & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
 
@@ -39,7 +39,7 @@ Partial Public Class FormJuego
         Do
 
             Dim DirAct As String = APPpath & "graficos/ini" & DecImang + 16 & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1
 
@@ -57,7 +57,7 @@ Partial Public Class FormJuego
         Do
 
             Dim DirAct As String = APPpath & "graficos/inl" & DecImang & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
 
@@ -66,7 +66,7 @@ Partial Public Class FormJuego
         Do
 
             Dim DirAct As String = APPpath & "graficos/inl" & DecImang + 16 & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1
 
@@ -86,7 +86,7 @@ Partial Public Class FormJuego
         Do
 
             Dim DirAct As String = APPpath & "graficos/in1" & DecImang & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang + 16, imagen)
             DecImang = DecImang + 1
 
@@ -95,7 +95,7 @@ Partial Public Class FormJuego
         Do
 
             Dim DirAct As String = APPpath & "graficos/in1" & DecImang + 16 & ".bmp"
-            Dim imagen As New Bitmap(System.Drawing.Image.FromFile(DirAct, False))
+            Dim imagen As Bitmap = CargarImagen(DirAct)
             LoadDecorado(DecImang, imagen)
             DecImang = DecImang + 1
 
@@ -295,7 +295,7 @@ Partial Public Class FormJuego
             KOsumo = True
 
             Lninja = 1000
-            Tsumo = 1000
+            Tninja = 1000
             KOninja = True
             KoBruce = True
 
@@ -307,7 +307,7 @@ Partial Public Class FormJuego
             KOsumo = True
 
             Lninja = 1000
-            Tsumo = 1000
+            Tninja = 1000
             KOninja = True
 
             ' In stage 15, Lbruce shifts one pixel per call inside these bands. The Tbruce ranges

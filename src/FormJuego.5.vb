@@ -114,13 +114,13 @@ Partial Public Class FormJuego
             Dim rutaImagen As String = APPpath & ImagenCargar
             ' Each slot receives its own Bitmap, so disposing one panel's image never affects
             ' another panel.
-            Dim DecoImage As Image = New Bitmap(Image.FromFile(rutaImagen, False))
+            Dim DecoImage As Image = CargarImagen(rutaImagen)
             LoadDecorado(imageCoord + 16, DecoImage)
         Next
         For imageCoord = 1 To 16
             Dim rutaImagen As String = APPpath & "graficos/ini01.bmp"
 
-            Dim DecoImage As Image = New Bitmap(Image.FromFile(rutaImagen, False))
+            Dim DecoImage As Image = CargarImagen(rutaImagen)
             LoadDecorado(imageCoord, DecoImage)
         Next
     End Sub
@@ -139,54 +139,54 @@ Partial Public Class FormJuego
         ' transparent.
         If corte1 Is Nothing Then
             Dim rutaImagen As String = APPpath & "graficos/corte1.bmp"
-            corte1 = New Bitmap(Image.FromFile(rutaImagen, False))
+            corte1 = CargarImagen(rutaImagen)
             rutaImagen = APPpath & "graficos/corte2.bmp"
-            corte2 = New Bitmap(Image.FromFile(rutaImagen, False))
+            corte2 = CargarImagen(rutaImagen)
             corte1.MakeTransparent(Color.Magenta)
             corte2.MakeTransparent(Color.Magenta)
         End If
         If bichos1 Is Nothing Then
             Dim rutaImagen As String = APPpath & "graficos/bicho1.bmp"
-            bichos1 = New Bitmap(Image.FromFile(rutaImagen, False))
+            bichos1 = CargarImagen(rutaImagen)
             rutaImagen = APPpath & "graficos/bicho2.bmp"
-            bichos2 = New Bitmap(Image.FromFile(rutaImagen, False))
+            bichos2 = CargarImagen(rutaImagen)
             bichos1.MakeTransparent(Color.Magenta)
             bichos2.MakeTransparent(Color.Magenta)
         End If
         If bola1 Is Nothing Then
             Dim rutaImagen As String = APPpath & "graficos/bola1.bmp"
-            bola1 = New Bitmap(Image.FromFile(rutaImagen, False))
+            bola1 = CargarImagen(rutaImagen)
             rutaImagen = APPpath & "graficos/bola2.bmp"
-            bola2 = New Bitmap(Image.FromFile(rutaImagen, False))
+            bola2 = CargarImagen(rutaImagen)
             bola1.MakeTransparent(Color.Magenta)
             bola2.MakeTransparent(Color.Magenta)
         End If
         If fuego0 Is Nothing Then
             Dim rutaImagen As String = APPpath & "graficos/fuego0.bmp"
-            fuego0 = New Bitmap(Image.FromFile(rutaImagen, False))
+            fuego0 = CargarImagen(rutaImagen)
             fuego0.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/fuego1.bmp"
-            fuego1 = New Bitmap(Image.FromFile(rutaImagen, False))
+            fuego1 = CargarImagen(rutaImagen)
             fuego1.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/fuego2.bmp"
-            fuego2 = New Bitmap(Image.FromFile(rutaImagen, False))
+            fuego2 = CargarImagen(rutaImagen)
             fuego2.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/fuego3.bmp"
-            fuego3 = New Bitmap(Image.FromFile(rutaImagen, False))
+            fuego3 = CargarImagen(rutaImagen)
             fuego3.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/fuego4.bmp"
-            fuego4 = New Bitmap(Image.FromFile(rutaImagen, False))
+            fuego4 = CargarImagen(rutaImagen)
             fuego4.MakeTransparent(Color.Magenta)
         End If
         If laser1 Is Nothing Then
             Dim rutaImagen As String = APPpath & "graficos/laser1.bmp"
-            laser1 = New Bitmap(Image.FromFile(rutaImagen, False))
+            laser1 = CargarImagen(rutaImagen)
             laser1.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/laser2.bmp"
-            laser2 = New Bitmap(Image.FromFile(rutaImagen, False))
+            laser2 = CargarImagen(rutaImagen)
             laser2.MakeTransparent(Color.Magenta)
             rutaImagen = APPpath & "graficos/laser3.bmp"
-            laser3 = New Bitmap(Image.FromFile(rutaImagen, False))
+            laser3 = CargarImagen(rutaImagen)
             laser3.MakeTransparent(Color.Magenta)
         End If
     End Sub

@@ -299,10 +299,12 @@ SUMO:
             TimeObjArray = TimeObjArray + 1
             temprr = APPpath & "graficos/pajaros" & TimeObjArray & ".bmp"
             If TimeObjArray >= 2 Then TimeObjArray = 0
-            rr = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            rr = CargarImagen(temprr)
             'TRANSPARENCIA
             rr.MakeTransparent(Color.Magenta)
-            ' Screen 1 needs one moving object and screen 3 needs four.
+            ' Screen 1 needs one moving object and screen 3 needs four. They all share one bitmap,
+            ' which is disposed once it is replaced.
+            Dim anterior As Image = MyControlArrayObjetos.Item(0).BackgroundImage
             If FASE = 1 Then
                 MyControlArrayObjetos.Item(0).BackgroundImage = rr
             End If
@@ -312,6 +314,7 @@ SUMO:
                 MyControlArrayObjetos.Item(2).BackgroundImage = rr
                 MyControlArrayObjetos.Item(3).BackgroundImage = rr
             End If
+            anterior.Dispose()
             rr = Nothing
         End If
         '/// kARATELASER PUENTE4 EN LAS FASES  //////
@@ -454,17 +457,18 @@ SUMO:
             Dim gfx As System.Drawing.Graphics
             Dim RRRINTA, RRRINT1, RRRINT2 As System.Drawing.Bitmap
             temprr = APPpath & "graficos/" & imagen1
-            RRRINTA = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRRINTA = CargarImagen(temprr)
             RRRINTA.MakeTransparent(Color.Magenta)
             RRR = New System.Drawing.Bitmap(OBJdeco1.BackgroundImage)
             RRR.MakeTransparent(Color.Magenta)
             gfx = Graphics.FromImage(RRR)
             gfx.DrawImage(RRRINTA, 0, 162)
+            gfx.Dispose() : RRRINTA.Dispose()
             OBJdeco1.BackgroundImage = RRR
 
             '----- tubo -------------------
             temprr = APPpath & "graficos/" & imagen2
-            RRRINT1 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRRINT1 = CargarImagen(temprr)
             'TRANSPARENCIA
             RRRINT1.MakeTransparent(Color.Magenta)
             RRR1 = New System.Drawing.Bitmap(OBJdeco2.BackgroundImage)
@@ -472,12 +476,13 @@ SUMO:
             RRR1.MakeTransparent(Color.Magenta)
             gfx = Graphics.FromImage(RRR1)
             gfx.DrawImage(RRRINT1, 0, 162)
+            gfx.Dispose() : RRRINT1.Dispose()
             OBJdeco2.BackgroundImage = RRR1
 
             ' ------------SUELO2---------------
 
             temprr = APPpath & "graficos/" & imagen3
-            RRRINT2 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRRINT2 = CargarImagen(temprr)
             'TRANSPARENCIA
             RRRINT2.MakeTransparent(Color.Magenta)
             RRR2 = New System.Drawing.Bitmap(OBJdeco3.BackgroundImage)
@@ -485,6 +490,7 @@ SUMO:
             RRR2.MakeTransparent(Color.Magenta)
             gfx = Graphics.FromImage(RRR2)
             gfx.DrawImage(RRRINT2, 0, 162)
+            gfx.Dispose() : RRRINT2.Dispose()
             OBJdeco3.BackgroundImage = RRR2
             objetospintados = 1
         End If
@@ -510,17 +516,18 @@ SUMO:
             Dim gfx As System.Drawing.Graphics
             Dim RRRINTA, RRRINT1 As System.Drawing.Bitmap
             temprr = APPpath & "graficos/" & imagen1
-            RRRINTA = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRRINTA = CargarImagen(temprr)
             RRRINTA.MakeTransparent(Color.Magenta)
             RRR = New System.Drawing.Bitmap(OBJdeco1.BackgroundImage)
             RRR.MakeTransparent(Color.Magenta)
             gfx = Graphics.FromImage(RRR)
             gfx.DrawImage(RRRINTA, 0, 0)
+            gfx.Dispose() : RRRINTA.Dispose()
             OBJdeco1.BackgroundImage = RRR
 
             '----- tubo -------------------
             temprr = APPpath & "graficos/" & imagen2
-            RRRINT1 = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRRINT1 = CargarImagen(temprr)
             'TRANSPARENCIA
             RRRINT1.MakeTransparent(Color.Magenta)
             RRR1 = New System.Drawing.Bitmap(OBJdeco2.BackgroundImage)
@@ -528,6 +535,7 @@ SUMO:
             RRR1.MakeTransparent(Color.Magenta)
             gfx = Graphics.FromImage(RRR1)
             gfx.DrawImage(RRRINT1, 0, 0)
+            gfx.Dispose() : RRRINT1.Dispose()
             OBJdeco2.BackgroundImage = RRR1
             objetospintados = 1
         End If
@@ -542,7 +550,7 @@ SUMO:
     ''' and the counter wraps to 1 at 210.
     ''' </summary>
     Private Sub ObjetoPuente()
-        If MyControlArrayObjetos.contador() < 7 Then Exit Sub
+        If MyControlArrayObjetos.contador() < 8 Then Exit Sub
         TimeRelay = TimeRelay + 1
         TimeObjArray = TimeObjArray + 1
         'PUENTE EXTRA
@@ -587,14 +595,17 @@ SUMO:
             Dim temprr As String
             temprr = APPpath & "graficos/puente2.bmp"
             If Pestadopuente = 1 Then temprr = APPpath & "graficos/puente.bmp"
-            RRR = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(temprr, False))
+            RRR = CargarImagen(temprr)
             RRR.MakeTransparent(Color.Magenta)
+            ' The image replaced is disposed unless pieces 6 and 7, which keep theirs, show it too.
+            Dim anterior As Image = MyControlArrayObjetos.Item(0).BackgroundImage
             MyControlArrayObjetos.Item(0).BackgroundImage = RRR
             MyControlArrayObjetos.Item(1).BackgroundImage = RRR
             MyControlArrayObjetos.Item(2).BackgroundImage = RRR
             MyControlArrayObjetos.Item(3).BackgroundImage = RRR
             MyControlArrayObjetos.Item(4).BackgroundImage = RRR
             MyControlArrayObjetos.Item(5).BackgroundImage = RRR
+            If anterior IsNot MyControlArrayObjetos.Item(6).BackgroundImage Then anterior.Dispose()
             RRR = Nothing
             Pestadopuente = 3
         End If

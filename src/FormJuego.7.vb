@@ -21,7 +21,7 @@ Partial Public Class FormJuego
 
 			'CARGAR LAS IMAGENES NUEVAS
 
-			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(direccionImagen1, False))
+			Dim imagennueva1 As System.Drawing.Bitmap = CargarImagen(direccionImagen1)
 			' Magenta is the sprite key colour, so it becomes see-through and does not cover the
 			' scenery.
 			imagennueva1.MakeTransparent(System.Drawing.Color.Magenta)
@@ -37,6 +37,7 @@ Partial Public Class FormJuego
 			GO1 = Graphics.FromImage(OBJimagenBITMAP1)
 			' The sprite always goes at x 0 inside the box, and posicionX is not used for drawing.
 			GO1.DrawImage(imagennueva1, 0, posicionY)
+			GO1.Dispose() : imagennueva1.Dispose()
 			OBJdeco1.BackgroundImage = OBJimagenBITMAP1
 
 			'*************************************************
@@ -66,7 +67,7 @@ Partial Public Class FormJuego
 			Dim direccionImagen1 As String = APPpath & "graficos/" & imagen1
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(direccionImagen1, False))
+			Dim imagennueva1 As System.Drawing.Bitmap = CargarImagen(direccionImagen1)
 			imagennueva1.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -75,6 +76,7 @@ Partial Public Class FormJuego
 			Dim GO1 As Graphics
 			GO1 = Graphics.FromImage(OBJimagenBITMAP1)
 			GO1.DrawImage(imagennueva1, 0 + Lbichofinal, 40 + Tbichofinal)
+			GO1.Dispose() : imagennueva1.Dispose()
 
 
 			' In phases 18 and 19, once the player passes x 400, the boss only slides right and
@@ -149,7 +151,7 @@ Partial Public Class FormJuego
 
 			'CARGAR LAS IMAGENES NUEVAS
 
-			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(direccionImagen1, False))
+			Dim imagennueva1 As System.Drawing.Bitmap = CargarImagen(direccionImagen1)
 			imagennueva1.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -159,6 +161,7 @@ Partial Public Class FormJuego
 			Dim GO1 As Graphics
 			GO1 = Graphics.FromImage(OBJimagenBITMAP1)
 			GO1.DrawImage(imagennueva1, 0, posicionY)
+			GO1.Dispose() : imagennueva1.Dispose()
 			OBJdeco1.BackgroundImage = OBJimagenBITMAP1
 
 			'*************************************************
@@ -230,7 +233,7 @@ Partial Public Class FormJuego
 				' of the first.
 				If FarolasCogidas = 109 Then Call borrarpared(200, Fase4)
 			Case "5"
-				If FarolasCogidas < 201 Then ObjetosParedes("murocueva.bmp", 4, 40, Decorado5, 1)
+				If FarolasCogidas < 202 Then ObjetosParedes("murocueva.bmp", 4, 40, Decorado5, 1)
 				If FarolasCogidas = 202 Then Call borrarpared(300, Fase5)
 			Case "6"
 				If FarolasCogidas < 305 Then ObjetosParedes("murocueva.bmp", 29, -7, Decorado30, 4)
@@ -366,7 +369,7 @@ Partial Public Class FormJuego
 			Dim imagen1 As String = APPpath & "graficos/goo.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen1, False))
+			Dim imagennueva1 As System.Drawing.Bitmap = CargarImagen(imagen1)
 			imagennueva1.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -381,7 +384,7 @@ Partial Public Class FormJuego
 
 			GO1.Dispose()
 			imagen1 = Nothing
-			imagennueva1 = Nothing
+			imagennueva1.Dispose()
 
 			OBJdecorado = backg
 			If ctObjeto = 5 Then playsonido(13)
@@ -411,7 +414,7 @@ Partial Public Class FormJuego
 			Dim imagen1 As String = APPpath & "graficos/G_O1.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva1 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen1, False))
+			Dim imagennueva1 As System.Drawing.Bitmap = CargarImagen(imagen1)
 			imagennueva1.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -430,7 +433,7 @@ Partial Public Class FormJuego
 			Dim imagen2 As String = APPpath & "graficos/G_O2.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva2 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen2, False))
+			Dim imagennueva2 As System.Drawing.Bitmap = CargarImagen(imagen2)
 			imagennueva2.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -447,7 +450,7 @@ Partial Public Class FormJuego
 			Dim imagen3 As String = APPpath & "graficos/G_O3.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva3 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen3, False))
+			Dim imagennueva3 As System.Drawing.Bitmap = CargarImagen(imagen3)
 			imagennueva3.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -464,7 +467,7 @@ Partial Public Class FormJuego
 			Dim imagen4 As String = APPpath & "graficos/G_O4.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva4 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen4, False))
+			Dim imagennueva4 As System.Drawing.Bitmap = CargarImagen(imagen4)
 			imagennueva4.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -481,7 +484,7 @@ Partial Public Class FormJuego
 			Dim imagen5 As String = APPpath & "graficos/G_O5.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva5 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen5, False))
+			Dim imagennueva5 As System.Drawing.Bitmap = CargarImagen(imagen5)
 			imagennueva5.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -498,7 +501,7 @@ Partial Public Class FormJuego
 			Dim imagen6 As String = APPpath & "graficos/G_O6.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva6 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen6, False))
+			Dim imagennueva6 As System.Drawing.Bitmap = CargarImagen(imagen6)
 			imagennueva6.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP
@@ -515,7 +518,7 @@ Partial Public Class FormJuego
 			Dim imagen7 As String = APPpath & "graficos/G_O7.bmp"
 
 			'CARGAR LAS IMAGENES NUEVAS
-			Dim imagennueva7 As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(imagen7, False))
+			Dim imagennueva7 As System.Drawing.Bitmap = CargarImagen(imagen7)
 			imagennueva7.MakeTransparent(System.Drawing.Color.Magenta)
 
 			' PASA LA IMAGEN EXISTENTE A BIT MAP

@@ -219,7 +219,7 @@ Partial Public Class FormJuego
                 Rodillo4_EST = False
             End If
             If Rodillo4Ani >= 5 Then : TemObj = corte2
-                If FASE = 17 Then : TemObj = bichos1
+                If FASE = 17 Then : TemObj = bichos2
                 End If
                 Rodillo4_EST = True
             End If
@@ -683,12 +683,12 @@ Partial Public Class FormJuego
 
     ''' <summary>
     ''' This counter runs on every call, not only while knocked out. Every 150 calls it wraps to 0
-    ''' and clears KoBruce. Being hit does not reset it, so a knockdown ends at the next wrap and
-    ''' can last anywhere from 1 to 150 calls.
+    ''' and clears KoBruce while he has energy left. Being hit does not reset it, so a knockdown
+    ''' ends at the next wrap and can last anywhere from 1 to 150 calls.
     ''' </summary>
     Private Sub BRUCEenKO()
         BruceResucitar = BruceResucitar + 1
-        If BruceResucitar >= 150 Then BruceResucitar = 0 : KoBruce = False
+        If BruceResucitar >= 150 Then BruceResucitar = 0 : If EnergyBruce > 0 Then KoBruce = False
 
         ' The counter's value picks the knockdown frames: thrown (0-25), recovering (26-45),
         ' alternating 14/15 poses (46-120), then the final pose (121+).

@@ -229,10 +229,10 @@ Partial Public Class FormJuego
     '-----------------------MODULO DE RADIO---------------------
     Private Function Radio(ByVal Lpersonaje1 As Int16, ByVal Tpersonaje1 As Int16, ByVal Lpersonaje2 As Int16, ByVal Tpersonaje2 As Int16, ByVal LRSTDistancia As Int16, ByVal TRSTDistancia As Int16)
 
-        ' Square box, edges included: TRSTDistancia bounds both the horizontal and vertical
-        ' offset. Example: (100,200) against (160,250) is inside at 70 and outside at 30.
+        ' Box with edges included: LRSTDistancia bounds the horizontal offset and TRSTDistancia
+        ' the vertical one. Example: (100,200) against (160,220) is inside at 70, 30.
         Radio = False
-        If Lpersonaje1 - TRSTDistancia <= Lpersonaje2 And Lpersonaje1 + TRSTDistancia >= Lpersonaje2 And Tpersonaje1 - TRSTDistancia <= Tpersonaje2 And Tpersonaje1 + TRSTDistancia >= Tpersonaje2 Then Radio = True
+        If Lpersonaje1 - LRSTDistancia <= Lpersonaje2 And Lpersonaje1 + LRSTDistancia >= Lpersonaje2 And Tpersonaje1 - TRSTDistancia <= Tpersonaje2 And Tpersonaje1 + TRSTDistancia >= Tpersonaje2 Then Radio = True
         ' Each call also runs CogeFarolas, DanoLaser and DanoFuego, so the fire counters advance
         ' once per Radio call and the number of Radio calls per frame sets how fast the traps
         ' burn.

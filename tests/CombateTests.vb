@@ -36,8 +36,8 @@ Public Class CombateTests
     End Sub
 
     ''' <summary>
-    ''' Spikes on screen 5 take 80 of Bruce's energy and a ninja's blow 32; at no energy he loses a
-    ''' life and comes back with full energy where the screen starts him.
+    ''' Spikes on screen 5 take 80 of Bruce's energy and a ninja's blow, which reaches 70 px across,
+    ''' 32; at no energy he loses a life and comes back with full energy where the screen starts him.
     ''' </summary>
     <Fact>
     Public Sub PinchosYGolpesQuitanEnergiaYSinEnergiaPierdeUnaVida()
@@ -54,7 +54,7 @@ Public Class CombateTests
             juego("KoBruce") = False
             juego("Lbruce") = 100
             juego("Tbruce") = 100
-            juego("Lninja") = 120
+            juego("Lninja") = 150
             juego("Tninja") = 100
             juego("NinjaGolpe") = True
             juego("TempoNinja") = 20

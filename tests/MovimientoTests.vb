@@ -1,7 +1,7 @@
 Public Class MovimientoTests
     ''' <summary>
     ''' Right walks Bruce 4 px a tick until the wall of screen 1 at 580 holds him; Q jumps him off
-    ''' the floor at 120 and he lands on it again.
+    ''' the floor at 120 and he lands on it again. Each frame's tile replaces and frees the last.
     ''' </summary>
     <Fact>
     Public Sub AndaSaltaYLoParanParedYSuelo()
@@ -10,6 +10,10 @@ Public Class MovimientoTests
             juego.Tecla(Keys.Right)
             juego.Tick(5)
             Assert.Equal(20S, juego("Lbruce"))
+            Dim cuadro As Image = CType(juego("Decorado1"), PictureBox).BackgroundImage
+            juego.Tick()
+            Assert.Throws(Of ArgumentException)(Function() cuadro.Width)
+            Assert.Equal(CType(CType(juego("Fase1"), ImageList).Images(16), Bitmap).GetPixel(1, 1), juego.Fondo("Decorado1"))
             juego("Lbruce") = 560
             juego.Tick(10)
             Assert.Equal(580S, juego("Lbruce"))
@@ -67,7 +71,7 @@ Public Class MovimientoTests
 
     ''' <summary>
     ''' The right exit of screen 1, high up, leads to screen 2 with its own start places; Backspace
-    ''' skips on to screen 3.
+    ''' skips on to screen 3, whose four birds share one picture, freed when the next replaces it.
     ''' </summary>
     <Fact>
     Public Sub LaSalidaLlevaALaPantallaSiguiente()
@@ -86,6 +90,12 @@ Public Class MovimientoTests
             juego.Tecla(Keys.Back)
             Assert.Equal(3S, juego("FASE"))
             Assert.Equal(CType(CType(juego("Fase3"), ImageList).Images(16), Bitmap).GetPixel(1, 1), juego.Fondo("Decorado1"))
+            Dim pajaros As FormJuego.ObjetosMovi = CType(juego("MyControlArrayObjetos"), FormJuego.ObjetosMovi)
+            Dim pajaro As Image = pajaros(0).BackgroundImage
+            Assert.All(Enumerable.Range(0, 4), Sub(i) Assert.Same(pajaro, pajaros(i).BackgroundImage))
+            juego.TickObjetos()
+            Assert.Throws(Of ArgumentException)(Function() pajaro.Width)
+            Assert.All(Enumerable.Range(1, 3), Sub(i) Assert.Same(pajaros(0).BackgroundImage, pajaros(i).BackgroundImage))
         End Using
     End Sub
 End Class
