@@ -155,12 +155,13 @@ Partial Public Class FormJuego
             TempoSumo = TempoSumo + 1
 
             ' Ticks 1 to 10 use sprite 3. Ticks 11 to 27 jump with sprite 9, 2 px forward per tick
-            ' and 4 px up unless abj is True (68 px over 17 ticks). Tick 28 matches neither range.
+            ' and 4 px up unless abj is True (68 px over 17 ticks). Tick 28 matches neither range
+            ' and keeps the sprite of tick 27.
             ' From 29 the sumo charges 5 px per tick, 160 px by tick 60.
             If TempoSumo < 11 Then
                 SumoImage = SpriteSumo.Images.Item(3)
             End If
-            If TempSumoFlip = True Then
+            If TempSumoFlip = True And TempoSumo < 11 Then
                 SumoImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
             End If
             MoveSumo = 0
