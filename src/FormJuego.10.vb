@@ -70,7 +70,7 @@ Partial Public Class FormJuego
                     End If
                     patada = False
                     playsonido(16)
-                    If EnergySumo < 10 Then SumoImage = SpriteSumo.Images(1)
+                    If EnergySumo < 10 And indice <> 1 Then SumoImage = SpriteSumo.Images(1)
                     salida = True
                 End If
             Else
@@ -88,7 +88,7 @@ Partial Public Class FormJuego
                     End If
                     patada = False
                     playsonido(16)
-                    If EnergySumo < 10 Then SumoImage = SpriteSumo.Images(1)
+                    If EnergySumo < 10 And indice <> 1 Then SumoImage = SpriteSumo.Images(1)
                     salida = True
                 End If
             End If
@@ -107,7 +107,7 @@ Partial Public Class FormJuego
                     End If
                     patada = False
                     playsonido(16)
-                    If EnergyNinja < 10 Then NinjaImage = SpriteNinja.Images(1)
+                    If EnergyNinja < 10 And indice <> 1 Then NinjaImage = SpriteNinja.Images(1)
                     salida = True
                 End If
             Else
@@ -125,7 +125,7 @@ Partial Public Class FormJuego
                     End If
                     patada = False
                     playsonido(16)
-                    If EnergyNinja < 10 Then NinjaImage = SpriteNinja.Images(1)
+                    If EnergyNinja < 10 And indice <> 1 Then NinjaImage = SpriteNinja.Images(1)
                     salida = True
                 End If
             End If

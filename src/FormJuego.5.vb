@@ -466,7 +466,8 @@ Partial Public Class FormJuego
             End If
         End If
         If (e.KeyCode = Keys.Q Or e.KeyCode = Keys.Up) And Not BruceenAire And Not BruceenBarra Then
-            arr = True
+            ' Releasing up on the ground ends a climb step, but not a jump that has begun.
+            If BruceSalta = 0 Then arr = False
         ElseIf (e.KeyCode = Keys.A Or e.KeyCode = Keys.Down) And Not BruceenAire And Not BruceenBarra Then
             ' Crouch is released only on the ground. If the key is let go in the air or on a bar,
             ' abj stays set.

@@ -350,10 +350,6 @@ Partial Public Class FormJuego
                     End If
                 End If
 
-                ' The scan stops after the first hit, so traps later in the list are not advanced
-                ' in this call.
-                If Hit = True Then Exit For
-
             End If
 
             ' This check sits outside the fire trap block and runs for every object, so every
