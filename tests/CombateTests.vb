@@ -7,6 +7,8 @@ Public Class CombateTests
     Public Sub PunoYPatadaDerribanYPuntuan()
         Using juego As Juego = Juego.Partida()
             juego.Tick(30)
+            ' The enemies roll their attacks at random; none is under way when Bruce strikes.
+            juego("NinjaGolpe") = False
             juego("Lbruce") = 100
             juego("Tbruce") = 120
             juego("Lninja") = 140
@@ -21,6 +23,7 @@ Public Class CombateTests
             juego.Soltar(Keys.Space)
 
             juego("SumoMuerto") = False
+            juego("SumoGolpe") = False
             juego("Lbruce") = 300
             juego("Lsumo") = 345
             juego("Tsumo") = 120
