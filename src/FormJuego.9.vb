@@ -246,7 +246,6 @@ Partial Public Class FormJuego
     Private Sub DanoFuego()
         'Vemos si hay objetos hay objetos que realizan observación
         If MyControlArrayObjetos.contador <= 0 Then Exit Sub
-        Dim Hit As Boolean = False
 
         For i As Int16 = 0 To MyControlArrayObjetos.contador - 1
             ' AccessibleDescription must be numeric on every object; 2 marks a fire trap. Its Name
@@ -301,7 +300,6 @@ Partial Public Class FormJuego
                             Dim flip As Int16 = CInt(Rnd(2))
                             If flip = 1 Then BruceImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                             patada = False
-                            Hit = True
                         End If
                     End If
                 Else
@@ -314,7 +312,6 @@ Partial Public Class FormJuego
                             Dim flip As Int16 = CInt(Rnd(2))
                             If flip = 1 Then BruceImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                             patada = False
-                            Hit = True
                         End If
                     End If
                 End If
@@ -331,7 +328,6 @@ Partial Public Class FormJuego
                             Dim flip As Int16 = CInt(Rnd(2))
                             If flip = 1 Then NinjaImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                             patada = False
-                            Hit = True
                         End If
                     End If
                 Else
@@ -345,7 +341,6 @@ Partial Public Class FormJuego
                             Dim flip As Int16 = CInt(Rnd(2))
                             If flip = 1 Then NinjaImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                             patada = False
-                            Hit = True
                         End If
                     End If
                 End If
@@ -366,7 +361,6 @@ Partial Public Class FormJuego
                         Dim flip As Int16 = CInt(Rnd(2))
                         If flip = 1 Then SumoImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         patada = False
-                        Hit = True
                     End If
                 End If
             Else
@@ -380,7 +374,6 @@ Partial Public Class FormJuego
                         Dim flip As Int16 = CInt(Rnd(2))
                         If flip = 1 Then SumoImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         patada = False
-                        Hit = True
                     End If
                 End If
             End If
