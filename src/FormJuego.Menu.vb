@@ -21,7 +21,6 @@ Partial Public Class FormJuego
         BorrarArrayFarolas()
         ' Menu music. Canciones also sets UltCancion to 5, which overrides the 0 set above.
         Canciones(5)
-        Dim Map As Int16 = 33
         Dim DecImang As Int16 = 1
 
         Do
@@ -52,7 +51,6 @@ Partial Public Class FormJuego
     ''' Same tiling as CargarMenu with the inl prefix. It changes no game state and starts no music.
     ''' </summary>
     Private Sub CargarHistoria()
-        Dim Map As Int16 = 33
         Dim DecImang As Int16 = 1
         Do
 
@@ -80,7 +78,6 @@ Partial Public Class FormJuego
     ''' are set.
     ''' </summary>
     Private Sub CargarFinal()
-        Dim Map As Int16 = 33
         Dim DecImang As Int16 = 1
 
         Do
@@ -258,18 +255,12 @@ Partial Public Class FormJuego
         Dim cpunt1, cpunt2, cpunt3, cpunt4, cpunt5, cpunt6, fantasma As String
         Dim mensa As String
         mensa = Spuntos.ToString
-        cpunt1 = mensa
-        cpunt1 = cpunt1.Substring(5, 1)
-        cpunt2 = mensa
-        cpunt2 = cpunt2.Substring(4, 1)
-        cpunt3 = mensa
-        cpunt3 = cpunt3.Substring(3, 1)
-        cpunt4 = mensa
-        cpunt4 = cpunt4.Substring(2, 1)
-        cpunt5 = mensa
-        cpunt5 = cpunt5.Substring(1, 1)
-        cpunt6 = mensa
-        cpunt6 = cpunt6.Substring(0, 1)
+        cpunt1 = mensa.Substring(5, 1)
+        cpunt2 = mensa.Substring(4, 1)
+        cpunt3 = mensa.Substring(3, 1)
+        cpunt4 = mensa.Substring(2, 1)
+        cpunt5 = mensa.Substring(1, 1)
+        cpunt6 = mensa.Substring(0, 1)
         ' Puntos6 shows the leading digit minus one. For example, 100250 displays the images
         ' 0,0,0,2,5,0 from Puntos6 down to Puntos1.
         fantasma = cpunt6 - 1

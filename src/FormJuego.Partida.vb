@@ -102,7 +102,6 @@ Partial Public Class FormJuego
 
         If FASE = 18 Then Canciones(6)
         Dim imageCoord As Short
-        Dim icX As Short = 33
 
         ' Slots 17 to 32 (imageCoord + 16) get ini02, except the first three on stage 18, which
         ' get ini01. Slots 1 to 16 always get ini01.
