@@ -616,7 +616,7 @@ Partial Public Class FormJuego
 
 
 			' With TR 98 the player's top must be between 83 and 107.
-			If CShort(Tbruce - TRA) >= TR - 15 And CShort(Tbruce - TRA) <= TR + 9 Then
+			If Tbruce - TRA >= TR - 15 And Tbruce - TRA <= TR + 9 Then
 				' In phase 20, crouching avoids the ball.
 				If FASE = 20 And abj = True Then
 				Else

@@ -39,8 +39,8 @@ Partial Public Class FormJuego
                 End If
             Else
                 If CInt(MyControlArrayObjetos(x).AccessibleDescription) = 1 And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) <= (Lbruce - MyControlArrayObjetos(x).Left) And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) >= ((Lbruce - 56) - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) <= (Lbruce - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) >= ((Lbruce - 56) - MyControlArrayObjetos(x).Left) And _
                 (MyControlArrayObjetos(x).Top - 174) <= Tbruce + 40 And (MyControlArrayObjetos(x).Top - 174) >= (Tbruce - 15) And _
                 MyControlArrayObjetos(x).Visible = True Then
                     BruceDano(10)
@@ -75,8 +75,8 @@ Partial Public Class FormJuego
                 End If
             Else
                 If CInt(MyControlArrayObjetos(x).AccessibleDescription) = 1 And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) <= (Lsumo - MyControlArrayObjetos(x).Left) And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) >= ((Lsumo - 56) - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) <= (Lsumo - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) >= ((Lsumo - 56) - MyControlArrayObjetos(x).Left) And _
                 (MyControlArrayObjetos(x).Top - 174) <= Tsumo + 40 And (MyControlArrayObjetos(x).Top - 174) >= (Tsumo - 15) And _
                 MyControlArrayObjetos(x).Visible = True Then
                     EnergySumo = -10
@@ -112,8 +112,8 @@ Partial Public Class FormJuego
                 End If
             Else
                 If CInt(MyControlArrayObjetos(x).AccessibleDescription) = 1 And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) <= (Lninja - MyControlArrayObjetos(x).Left) And _
-                CInt(CDbl(MyControlArrayObjetos(x).AccessibleName) - 2000) >= ((Lninja - 56) - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) <= (Lninja - MyControlArrayObjetos(x).Left) And _
+                CInt(MyControlArrayObjetos(x).AccessibleName - 2000) >= ((Lninja - 56) - MyControlArrayObjetos(x).Left) And _
                 (MyControlArrayObjetos(x).Top - 174) <= Tninja + 40 And (MyControlArrayObjetos(x).Top - 174) >= (Tninja - 15) And _
                 MyControlArrayObjetos(x).Visible = True Then
                     EnergyNinja = -10
@@ -164,8 +164,8 @@ Partial Public Class FormJuego
             Else
                 ' This uses the same second-row encoding as the lasers: 2000 off the offset and
                 ' 174 off Top.
-                If CInt(CDbl(MyControlArray(x).AccessibleName) - 2000) <= (Lbruce - MyControlArray(x).Left) And _
-                CInt(CDbl(MyControlArray(x).AccessibleName) - 2000) >= ((Lbruce - 36) - MyControlArray(x).Left) And _
+                If CInt(MyControlArray(x).AccessibleName - 2000) <= (Lbruce - MyControlArray(x).Left) And _
+                CInt(MyControlArray(x).AccessibleName - 2000) >= ((Lbruce - 36) - MyControlArray(x).Left) And _
                 (MyControlArray(x).Top - 174) <= Tbruce And (MyControlArray(x).Top - 174) >= (Tbruce - 10) And _
                 MyControlArray(x).Visible = True Then
                     FarolasCogidas += 1

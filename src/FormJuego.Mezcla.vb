@@ -66,7 +66,7 @@ Partial Public Class FormJuego
             ' previous result again, so the draws stack up.
             Dim aux As New Drawing.Bitmap(TempDecorado)
             Dim g1 As Graphics = Graphics.FromImage(aux)
-            g1.DrawImage(BruceImage, CInt(Lbruce), CInt(Tbruce))
+            g1.DrawImage(BruceImage, Lbruce, Tbruce)
             Reemplazar(TempDecorado, aux, hostimage)
             g1.Dispose()
         End If
@@ -77,105 +77,105 @@ Partial Public Class FormJuego
         If Lbruce >= -24 And Lbruce <= 80 And Tbruce >= -48 Then
             Dim aux1 As New Drawing.Bitmap(TempDecorado2)
             Dim g2 As Graphics = Graphics.FromImage(aux1)
-            g2.DrawImage(BruceImage, Lbruce - 40, CInt(Tbruce))
+            g2.DrawImage(BruceImage, Lbruce - 40, Tbruce)
             Reemplazar(TempDecorado2, aux1, HostImage2)
             g2.Dispose()
         End If
         If Lbruce >= 16 And Lbruce <= 120 And Tbruce >= -48 Then
             Dim aux2 As New Drawing.Bitmap(TempDecorado3)
             Dim g3 As Graphics = Graphics.FromImage(aux2)
-            g3.DrawImage(BruceImage, Lbruce - 80, CInt(Tbruce))
+            g3.DrawImage(BruceImage, Lbruce - 80, Tbruce)
             Reemplazar(TempDecorado3, aux2, HostImage3)
             g3.Dispose()
         End If
         If Lbruce >= 56 And Lbruce <= 160 And Tbruce >= -48 Then
             Dim aux3 As New Drawing.Bitmap(TempDecorado4)
             Dim g4 As Graphics = Graphics.FromImage(aux3)
-            g4.DrawImage(BruceImage, Lbruce - 120, CInt(Tbruce))
+            g4.DrawImage(BruceImage, Lbruce - 120, Tbruce)
             Reemplazar(TempDecorado4, aux3, HostImage4)
             g4.Dispose()
         End If
         If Lbruce >= 96 And Lbruce <= 200 And Tbruce >= -48 Then
             Dim aux4 As New Drawing.Bitmap(TempDecorado5)
             Dim g5 As Graphics = Graphics.FromImage(aux4)
-            g5.DrawImage(BruceImage, Lbruce - 160, CInt(Tbruce))
+            g5.DrawImage(BruceImage, Lbruce - 160, Tbruce)
             Reemplazar(TempDecorado5, aux4, HostImage5)
             g5.Dispose()
         End If
         If Lbruce >= 136 And Lbruce <= 240 And Tbruce >= -48 Then
             Dim aux5 As New Drawing.Bitmap(TempDecorado6)
             Dim g6 As Graphics = Graphics.FromImage(aux5)
-            g6.DrawImage(BruceImage, Lbruce - 200, CInt(Tbruce))
+            g6.DrawImage(BruceImage, Lbruce - 200, Tbruce)
             Reemplazar(TempDecorado6, aux5, HostImage6)
             g6.Dispose()
         End If
         If Lbruce >= 176 And Lbruce <= 280 And Tbruce >= -48 Then
             Dim aux6 As New Drawing.Bitmap(TempDecorado7)
             Dim g7 As Graphics = Graphics.FromImage(aux6)
-            g7.DrawImage(BruceImage, Lbruce - 240, CInt(Tbruce))
+            g7.DrawImage(BruceImage, Lbruce - 240, Tbruce)
             Reemplazar(TempDecorado7, aux6, HostImage7)
             g7.Dispose()
         End If
         If Lbruce >= 216 And Lbruce <= 320 And Tbruce >= -48 Then
             Dim aux7 As New Drawing.Bitmap(TempDecorado8)
             Dim g8 As Graphics = Graphics.FromImage(aux7)
-            g8.DrawImage(BruceImage, Lbruce - 280, CInt(Tbruce))
+            g8.DrawImage(BruceImage, Lbruce - 280, Tbruce)
             Reemplazar(TempDecorado8, aux7, HostImage8)
             g8.Dispose()
         End If
         If Lbruce >= 256 And Lbruce <= 360 And Tbruce >= -48 Then
             Dim aux8 As New Drawing.Bitmap(TempDecorado9)
             Dim g9 As Graphics = Graphics.FromImage(aux8)
-            g9.DrawImage(BruceImage, Lbruce - 320, CInt(Tbruce))
+            g9.DrawImage(BruceImage, Lbruce - 320, Tbruce)
             Reemplazar(TempDecorado9, aux8, HostImage9)
             g9.Dispose()
         End If
         If Lbruce >= 296 And Lbruce <= 400 And Tbruce >= -48 Then
             Dim aux9 As New Drawing.Bitmap(TempDecorado10)
             Dim g10 As Graphics = Graphics.FromImage(aux9)
-            g10.DrawImage(BruceImage, Lbruce - 360, CInt(Tbruce))
+            g10.DrawImage(BruceImage, Lbruce - 360, Tbruce)
             Reemplazar(TempDecorado10, aux9, HostImage10)
             g10.Dispose()
         End If
         If Lbruce >= 336 And Lbruce <= 440 And Tbruce >= -48 Then
             Dim aux10 As New Drawing.Bitmap(TempDecorado11)
             Dim g11 As Graphics = Graphics.FromImage(aux10)
-            g11.DrawImage(BruceImage, Lbruce - 400, CInt(Tbruce))
+            g11.DrawImage(BruceImage, Lbruce - 400, Tbruce)
             Reemplazar(TempDecorado11, aux10, HostImage11)
             g11.Dispose()
         End If
         If Lbruce >= 376 And Lbruce <= 480 And Tbruce >= -48 Then
             Dim aux11 As New Drawing.Bitmap(TempDecorado12)
             Dim g12 As Graphics = Graphics.FromImage(aux11)
-            g12.DrawImage(BruceImage, Lbruce - 440, CInt(Tbruce))
+            g12.DrawImage(BruceImage, Lbruce - 440, Tbruce)
             Reemplazar(TempDecorado12, aux11, HostImage12)
             g12.Dispose()
         End If
         If Lbruce >= 416 And Lbruce <= 520 And Tbruce >= -48 Then
             Dim aux12 As New Drawing.Bitmap(TempDecorado13)
             Dim g13 As Graphics = Graphics.FromImage(aux12)
-            g13.DrawImage(BruceImage, Lbruce - 480, CInt(Tbruce))
+            g13.DrawImage(BruceImage, Lbruce - 480, Tbruce)
             Reemplazar(TempDecorado13, aux12, HostImage13)
             g13.Dispose()
         End If
         If Lbruce >= 456 And Lbruce <= 560 And Tbruce >= -48 Then
             Dim aux13 As New Drawing.Bitmap(TempDecorado14)
             Dim g14 As Graphics = Graphics.FromImage(aux13)
-            g14.DrawImage(BruceImage, Lbruce - 520, CInt(Tbruce))
+            g14.DrawImage(BruceImage, Lbruce - 520, Tbruce)
             Reemplazar(TempDecorado14, aux13, HostImage14)
             g14.Dispose()
         End If
         If Lbruce >= 496 And Lbruce <= 600 And Tbruce >= -48 Then
             Dim aux14 As New Drawing.Bitmap(TempDecorado15)
             Dim g15 As Graphics = Graphics.FromImage(aux14)
-            g15.DrawImage(BruceImage, Lbruce - 560, CInt(Tbruce))
+            g15.DrawImage(BruceImage, Lbruce - 560, Tbruce)
             Reemplazar(TempDecorado15, aux14, HostImage15)
             g15.Dispose()
         End If
         If Lbruce >= 536 And Lbruce <= 640 And Tbruce >= -48 Then
             Dim aux15 As New Drawing.Bitmap(TempDecorado16)
             Dim g16 As Graphics = Graphics.FromImage(aux15)
-            g16.DrawImage(BruceImage, Lbruce - 600, CInt(Tbruce))
+            g16.DrawImage(BruceImage, Lbruce - 600, Tbruce)
             Reemplazar(TempDecorado16, aux15, HostImage16)
             g16.Dispose()
         End If
@@ -186,7 +186,7 @@ Partial Public Class FormJuego
         If Lbruce >= -84 And Lbruce <= 50 And Tbruce <= 0 Then
             Dim aux16 As New Drawing.Bitmap(TempDecorado17)
             Dim g17 As Graphics = Graphics.FromImage(aux16)
-            g17.DrawImage(BruceImage, CInt(Lbruce), Tbruce + 174)
+            g17.DrawImage(BruceImage, Lbruce, Tbruce + 174)
             Reemplazar(TempDecorado17, aux16, HostImage17)
             g17.Dispose()
         End If
@@ -301,119 +301,119 @@ Partial Public Class FormJuego
         If Lninja <= 40 And Tninja >= -48 Then
             Dim aux32 As New Drawing.Bitmap(TempDecorado)
             Dim g33 As Graphics = Graphics.FromImage(aux32)
-            g33.DrawImage(NinjaImage, CInt(Lninja), CInt(Tninja))
+            g33.DrawImage(NinjaImage, Lninja, Tninja)
             Reemplazar(TempDecorado, aux32, hostimage)
             g33.Dispose()
         End If
         If Lninja >= -24 And Lninja <= 80 And Tninja >= -48 Then
             Dim aux33 As New Drawing.Bitmap(TempDecorado2)
             Dim g34 As Graphics = Graphics.FromImage(aux33)
-            g34.DrawImage(NinjaImage, Lninja - 40, CInt(Tninja))
+            g34.DrawImage(NinjaImage, Lninja - 40, Tninja)
             Reemplazar(TempDecorado2, aux33, HostImage2)
             g34.Dispose()
         End If
         If Lninja >= 16 And Lninja <= 120 And Tninja >= -48 Then
             Dim aux34 As New Drawing.Bitmap(TempDecorado3)
             Dim g35 As Graphics = Graphics.FromImage(aux34)
-            g35.DrawImage(NinjaImage, Lninja - 80, CInt(Tninja))
+            g35.DrawImage(NinjaImage, Lninja - 80, Tninja)
             Reemplazar(TempDecorado3, aux34, HostImage3)
             g35.Dispose()
         End If
         If Lninja >= 56 And Lninja <= 160 And Tninja >= -48 Then
             Dim aux35 As New Drawing.Bitmap(TempDecorado4)
             Dim g36 As Graphics = Graphics.FromImage(aux35)
-            g36.DrawImage(NinjaImage, Lninja - 120, CInt(Tninja))
+            g36.DrawImage(NinjaImage, Lninja - 120, Tninja)
             Reemplazar(TempDecorado4, aux35, HostImage4)
             g36.Dispose()
         End If
         If Lninja >= 96 And Lninja <= 200 And Tninja >= -48 Then
             Dim aux36 As New Drawing.Bitmap(TempDecorado5)
             Dim g37 As Graphics = Graphics.FromImage(aux36)
-            g37.DrawImage(NinjaImage, Lninja - 160, CInt(Tninja))
+            g37.DrawImage(NinjaImage, Lninja - 160, Tninja)
             Reemplazar(TempDecorado5, aux36, HostImage5)
             g37.Dispose()
         End If
         If Lninja >= 136 And Lninja <= 240 And Tninja >= -48 Then
             Dim aux37 As New Drawing.Bitmap(TempDecorado6)
             Dim g38 As Graphics = Graphics.FromImage(aux37)
-            g38.DrawImage(NinjaImage, Lninja - 200, CInt(Tninja))
+            g38.DrawImage(NinjaImage, Lninja - 200, Tninja)
             Reemplazar(TempDecorado6, aux37, HostImage6)
             g38.Dispose()
         End If
         If Lninja >= 176 And Lninja <= 280 And Tninja >= -48 Then
             Dim aux38 As New Drawing.Bitmap(TempDecorado7)
             Dim g39 As Graphics = Graphics.FromImage(aux38)
-            g39.DrawImage(NinjaImage, Lninja - 240, CInt(Tninja))
+            g39.DrawImage(NinjaImage, Lninja - 240, Tninja)
             Reemplazar(TempDecorado7, aux38, HostImage7)
             g39.Dispose()
         End If
         If Lninja >= 216 And Lninja <= 320 And Tninja >= -48 Then
             Dim aux39 As New Drawing.Bitmap(TempDecorado8)
             Dim g40 As Graphics = Graphics.FromImage(aux39)
-            g40.DrawImage(NinjaImage, Lninja - 280, CInt(Tninja))
+            g40.DrawImage(NinjaImage, Lninja - 280, Tninja)
             Reemplazar(TempDecorado8, aux39, HostImage8)
             g40.Dispose()
         End If
         If Lninja >= 256 And Lninja <= 360 And Tninja >= -48 Then
             Dim aux40 As New Drawing.Bitmap(TempDecorado9)
             Dim g41 As Graphics = Graphics.FromImage(aux40)
-            g41.DrawImage(NinjaImage, Lninja - 320, CInt(Tninja))
+            g41.DrawImage(NinjaImage, Lninja - 320, Tninja)
             Reemplazar(TempDecorado9, aux40, HostImage9)
             g41.Dispose()
         End If
         If Lninja >= 296 And Lninja <= 400 And Tninja >= -48 Then
             Dim aux41 As New Drawing.Bitmap(TempDecorado10)
             Dim g42 As Graphics = Graphics.FromImage(aux41)
-            g42.DrawImage(NinjaImage, Lninja - 360, CInt(Tninja))
+            g42.DrawImage(NinjaImage, Lninja - 360, Tninja)
             Reemplazar(TempDecorado10, aux41, HostImage10)
             g42.Dispose()
         End If
         If Lninja >= 336 And Lninja <= 440 And Tninja >= -48 Then
             Dim aux42 As New Drawing.Bitmap(TempDecorado11)
             Dim g43 As Graphics = Graphics.FromImage(aux42)
-            g43.DrawImage(NinjaImage, Lninja - 400, CInt(Tninja))
+            g43.DrawImage(NinjaImage, Lninja - 400, Tninja)
             Reemplazar(TempDecorado11, aux42, HostImage11)
             g43.Dispose()
         End If
         If Lninja >= 376 And Lninja <= 480 And Tninja >= -48 Then
             Dim aux43 As New Drawing.Bitmap(TempDecorado12)
             Dim g44 As Graphics = Graphics.FromImage(aux43)
-            g44.DrawImage(NinjaImage, Lninja - 440, CInt(Tninja))
+            g44.DrawImage(NinjaImage, Lninja - 440, Tninja)
             Reemplazar(TempDecorado12, aux43, HostImage12)
             g44.Dispose()
         End If
         If Lninja >= 416 And Lninja <= 520 And Tninja >= -48 Then
             Dim aux44 As New Drawing.Bitmap(TempDecorado13)
             Dim g45 As Graphics = Graphics.FromImage(aux44)
-            g45.DrawImage(NinjaImage, Lninja - 480, CInt(Tninja))
+            g45.DrawImage(NinjaImage, Lninja - 480, Tninja)
             Reemplazar(TempDecorado13, aux44, HostImage13)
             g45.Dispose()
         End If
         If Lninja >= 456 And Lninja <= 560 And Tninja >= -48 Then
             Dim aux45 As New Drawing.Bitmap(TempDecorado14)
             Dim g46 As Graphics = Graphics.FromImage(aux45)
-            g46.DrawImage(NinjaImage, Lninja - 520, CInt(Tninja))
+            g46.DrawImage(NinjaImage, Lninja - 520, Tninja)
             Reemplazar(TempDecorado14, aux45, HostImage14)
             g46.Dispose()
         End If
         If Lninja >= 496 And Lninja <= 600 And Tninja >= -48 Then
             Dim aux46 As New Drawing.Bitmap(TempDecorado15)
             Dim g47 As Graphics = Graphics.FromImage(aux46)
-            g47.DrawImage(NinjaImage, Lninja - 560, CInt(Tninja))
+            g47.DrawImage(NinjaImage, Lninja - 560, Tninja)
             Reemplazar(TempDecorado15, aux46, HostImage15)
             g47.Dispose()
         End If
         If Lninja >= 536 And Lninja <= 640 And Tninja >= -48 Then
             Dim aux47 As New Drawing.Bitmap(TempDecorado16)
             Dim g48 As Graphics = Graphics.FromImage(aux47)
-            g48.DrawImage(NinjaImage, Lninja - 600, CInt(Tninja))
+            g48.DrawImage(NinjaImage, Lninja - 600, Tninja)
             Reemplazar(TempDecorado16, aux47, HostImage16)
             g48.Dispose()
         End If
         If Lninja >= -84 And Lninja <= 50 And Tninja <= 0 Then
             Dim aux48 As New Drawing.Bitmap(TempDecorado17)
             Dim g49 As Graphics = Graphics.FromImage(aux48)
-            g49.DrawImage(NinjaImage, CInt(Lninja), Tninja + 174)
+            g49.DrawImage(NinjaImage, Lninja, Tninja + 174)
             Reemplazar(TempDecorado17, aux48, HostImage17)
             g49.Dispose()
         End If
@@ -528,119 +528,119 @@ Partial Public Class FormJuego
         If Lsumo < 40 And Tsumo >= -48 Then
             Dim aux64 As New Drawing.Bitmap(TempDecorado)
             Dim g65 As Graphics = Graphics.FromImage(aux64)
-            g65.DrawImage(SumoImage, CInt(Lsumo), CInt(Tsumo))
+            g65.DrawImage(SumoImage, Lsumo, Tsumo)
             Reemplazar(TempDecorado, aux64, hostimage)
             g65.Dispose()
         End If
         If Lsumo > -24 And Lsumo < 80 And Tsumo >= -48 Then
             Dim aux65 As New Drawing.Bitmap(TempDecorado2)
             Dim g66 As Graphics = Graphics.FromImage(aux65)
-            g66.DrawImage(SumoImage, Lsumo - 40, CInt(Tsumo))
+            g66.DrawImage(SumoImage, Lsumo - 40, Tsumo)
             Reemplazar(TempDecorado2, aux65, HostImage2)
             g66.Dispose()
         End If
         If Lsumo > 16 And Lsumo < 120 And Tsumo >= -48 Then
             Dim aux66 As New Drawing.Bitmap(TempDecorado3)
             Dim g67 As Graphics = Graphics.FromImage(aux66)
-            g67.DrawImage(SumoImage, Lsumo - 80, CInt(Tsumo))
+            g67.DrawImage(SumoImage, Lsumo - 80, Tsumo)
             Reemplazar(TempDecorado3, aux66, HostImage3)
             g67.Dispose()
         End If
         If Lsumo > 56 And Lsumo < 160 And Tsumo >= -48 Then
             Dim aux67 As New Drawing.Bitmap(TempDecorado4)
             Dim g68 As Graphics = Graphics.FromImage(aux67)
-            g68.DrawImage(SumoImage, Lsumo - 120, CInt(Tsumo))
+            g68.DrawImage(SumoImage, Lsumo - 120, Tsumo)
             Reemplazar(TempDecorado4, aux67, HostImage4)
             g68.Dispose()
         End If
         If Lsumo > 96 And Lsumo < 200 And Tsumo >= -48 Then
             Dim aux68 As New Drawing.Bitmap(TempDecorado5)
             Dim g69 As Graphics = Graphics.FromImage(aux68)
-            g69.DrawImage(SumoImage, Lsumo - 160, CInt(Tsumo))
+            g69.DrawImage(SumoImage, Lsumo - 160, Tsumo)
             Reemplazar(TempDecorado5, aux68, HostImage5)
             g69.Dispose()
         End If
         If Lsumo > 136 And Lsumo < 240 And Tsumo >= -48 Then
             Dim aux69 As New Drawing.Bitmap(TempDecorado6)
             Dim g70 As Graphics = Graphics.FromImage(aux69)
-            g70.DrawImage(SumoImage, Lsumo - 200, CInt(Tsumo))
+            g70.DrawImage(SumoImage, Lsumo - 200, Tsumo)
             Reemplazar(TempDecorado6, aux69, HostImage6)
             g70.Dispose()
         End If
         If Lsumo > 176 And Lsumo < 280 And Tsumo >= -48 Then
             Dim aux70 As New Drawing.Bitmap(TempDecorado7)
             Dim g71 As Graphics = Graphics.FromImage(aux70)
-            g71.DrawImage(SumoImage, Lsumo - 240, CInt(Tsumo))
+            g71.DrawImage(SumoImage, Lsumo - 240, Tsumo)
             Reemplazar(TempDecorado7, aux70, HostImage7)
             g71.Dispose()
         End If
         If Lsumo > 216 And Lsumo < 320 And Tsumo >= -48 Then
             Dim aux71 As New Drawing.Bitmap(TempDecorado8)
             Dim g72 As Graphics = Graphics.FromImage(aux71)
-            g72.DrawImage(SumoImage, Lsumo - 280, CInt(Tsumo))
+            g72.DrawImage(SumoImage, Lsumo - 280, Tsumo)
             Reemplazar(TempDecorado8, aux71, HostImage8)
             g72.Dispose()
         End If
         If Lsumo > 256 And Lsumo < 360 And Tsumo >= -48 Then
             Dim aux72 As New Drawing.Bitmap(TempDecorado9)
             Dim g73 As Graphics = Graphics.FromImage(aux72)
-            g73.DrawImage(SumoImage, Lsumo - 320, CInt(Tsumo))
+            g73.DrawImage(SumoImage, Lsumo - 320, Tsumo)
             Reemplazar(TempDecorado9, aux72, HostImage9)
             g73.Dispose()
         End If
         If Lsumo > 296 And Lsumo < 400 And Tsumo >= -48 Then
             Dim aux73 As New Drawing.Bitmap(TempDecorado10)
             Dim g74 As Graphics = Graphics.FromImage(aux73)
-            g74.DrawImage(SumoImage, Lsumo - 360, CInt(Tsumo))
+            g74.DrawImage(SumoImage, Lsumo - 360, Tsumo)
             Reemplazar(TempDecorado10, aux73, HostImage10)
             g74.Dispose()
         End If
         If Lsumo > 336 And Lsumo < 440 And Tsumo >= -48 Then
             Dim aux74 As New Drawing.Bitmap(TempDecorado11)
             Dim g75 As Graphics = Graphics.FromImage(aux74)
-            g75.DrawImage(SumoImage, Lsumo - 400, CInt(Tsumo))
+            g75.DrawImage(SumoImage, Lsumo - 400, Tsumo)
             Reemplazar(TempDecorado11, aux74, HostImage11)
             g75.Dispose()
         End If
         If Lsumo > 376 And Lsumo < 480 And Tsumo >= -48 Then
             Dim aux75 As New Drawing.Bitmap(TempDecorado12)
             Dim g76 As Graphics = Graphics.FromImage(aux75)
-            g76.DrawImage(SumoImage, Lsumo - 440, CInt(Tsumo))
+            g76.DrawImage(SumoImage, Lsumo - 440, Tsumo)
             Reemplazar(TempDecorado12, aux75, HostImage12)
             g76.Dispose()
         End If
         If Lsumo > 416 And Lsumo < 520 And Tsumo >= -48 Then
             Dim aux76 As New Drawing.Bitmap(TempDecorado13)
             Dim g77 As Graphics = Graphics.FromImage(aux76)
-            g77.DrawImage(SumoImage, Lsumo - 480, CInt(Tsumo))
+            g77.DrawImage(SumoImage, Lsumo - 480, Tsumo)
             Reemplazar(TempDecorado13, aux76, HostImage13)
             g77.Dispose()
         End If
         If Lsumo > 456 And Lsumo < 560 And Tsumo >= -48 Then
             Dim aux77 As New Drawing.Bitmap(TempDecorado14)
             Dim g78 As Graphics = Graphics.FromImage(aux77)
-            g78.DrawImage(SumoImage, Lsumo - 520, CInt(Tsumo))
+            g78.DrawImage(SumoImage, Lsumo - 520, Tsumo)
             Reemplazar(TempDecorado14, aux77, HostImage14)
             g78.Dispose()
         End If
         If Lsumo > 496 And Lsumo < 600 And Tsumo >= -48 Then
             Dim aux78 As New Drawing.Bitmap(TempDecorado15)
             Dim g79 As Graphics = Graphics.FromImage(aux78)
-            g79.DrawImage(SumoImage, Lsumo - 560, CInt(Tsumo))
+            g79.DrawImage(SumoImage, Lsumo - 560, Tsumo)
             Reemplazar(TempDecorado15, aux78, HostImage15)
             g79.Dispose()
         End If
         If Lsumo > 536 And Lsumo < 640 And Tsumo >= -48 Then
             Dim aux79 As New Drawing.Bitmap(TempDecorado16)
             Dim g80 As Graphics = Graphics.FromImage(aux79)
-            g80.DrawImage(SumoImage, Lsumo - 600, CInt(Tsumo))
+            g80.DrawImage(SumoImage, Lsumo - 600, Tsumo)
             Reemplazar(TempDecorado16, aux79, HostImage16)
             g80.Dispose()
         End If
         If Lsumo > -84 And Lsumo < 50 And Tsumo <= 0 Then
             Dim aux80 As New Drawing.Bitmap(TempDecorado17)
             Dim g81 As Graphics = Graphics.FromImage(aux80)
-            g81.DrawImage(SumoImage, CInt(Lsumo), Tsumo + 174)
+            g81.DrawImage(SumoImage, Lsumo, Tsumo + 174)
             Reemplazar(TempDecorado17, aux80, HostImage17)
             g81.Dispose()
         End If
