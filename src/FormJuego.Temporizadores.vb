@@ -286,7 +286,7 @@ SUMO:
         ' This restores the screen size held in ResolucionWidth and ResolucionHeight.
         Call resChanger.changeRes(ResolucionWidth, ResolucionHeight)
     End Sub
-    Private Sub PrivateObjetosArray()
+    Private Sub AnimarObjetos()
         '/////   ANIMO (si los hay) LOS OBJETOS MOVILES SOLO AQUI !!!! /////
         If MyControlArrayObjetos.Count <= 0 Then Exit Sub
         Dim rr As Bitmap
@@ -398,7 +398,7 @@ SUMO:
     End Sub
     Private Sub TOBJETOS_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TOBJETOS.Tick
         '// ANIMO LOS OBJETOS EN ARRAY ///////
-        Call PrivateObjetosArray()
+        Call AnimarObjetos()
         '///////////////////////////////////
         If GameOverActivo = False Then
             If GameOver = True Then Call ObjetoGAMEOVER()
@@ -545,7 +545,7 @@ SUMO:
         End If
     End Sub
     ''' <summary>
-    ''' The bridge cycle shares TimeObjArray with PrivateObjetosArray. Below 60, every 6th tick
+    ''' The bridge cycle shares TimeObjArray with AnimarObjetos. Below 60, every 6th tick
     ''' takes 3 back, so the counter climbs at half speed. The parts are hidden at 60, shown at 200,
     ''' and the counter wraps to 1 at 210.
     ''' </summary>
