@@ -1,10 +1,6 @@
 Partial Public Class FormJuego
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     'Ninja
     '---------------------
     Private Sub GolpeaNinja()

@@ -1,7 +1,7 @@
 Partial Public Class FormJuego
     Inherits System.Windows.Forms.Form
 
-#Region "Conrol Array para las farolas"
+#Region "Control Array para las farolas"
     ''' <summary>
     ''' A lantern: a picture on a Decorado box whose Image the timers change.
     ''' </summary>
