@@ -5,8 +5,7 @@ Public Class ObjetosTests
     ''' </summary>
     <Fact>
     Public Sub BruceCogeUnFarolillo()
-        Using juego As New Juego()
-            juego.Tecla(Keys.Space)
+        Using juego As Juego = Juego.Partida()
             Dim farolas As FormJuego.AddFarolas = CType(juego("MyControlArray"), FormJuego.AddFarolas)
             Dim farol As PictureBox = farolas(0)
             Assert.Same(juego("Decorado2"), farol.Parent)
@@ -29,8 +28,7 @@ Public Class ObjetosTests
     ''' </summary>
     <Fact>
     Public Sub UnLaserHiereABruce()
-        Using juego As New Juego()
-            juego.Tecla(Keys.Space)
+        Using juego As Juego = Juego.Partida()
             juego("FASE") = 3
             juego.Tecla(Keys.Back)
             Dim objetos As FormJuego.ObjetosMovi = CType(juego("MyControlArrayObjetos"), FormJuego.ObjetosMovi)

@@ -4,8 +4,7 @@ Public Class SonidoTests
     ''' </summary>
     <Fact>
     Public Sub ElCambioDePantallaPoneSuCancion()
-        Using juego As New Juego()
-            juego.Tecla(Keys.Space)
+        Using juego As Juego = Juego.Partida()
             juego("FASE") = 17
             Dim salida As String = ErrorEstandar.Capturar(Sub() juego.Tecla(Keys.Back))
             Assert.Equal(18S, juego("FASE"))
